@@ -1,0 +1,24 @@
+namespace SellaLio.Model.Entities
+{
+    using System;
+    
+    /// <summary>
+    /// Public messages for a hospital, with the same columns as the private message results.
+    /// </summary>
+    public class Sp_GetPublicMessagesByHospitalId_Result
+    {
+        public int messageId { get; set; }
+        public Nullable<System.DateTime> messageDate { get; set; }
+        public string messageText { get; set; }
+        public Nullable<int> messageTypeId { get; set; }
+        public Nullable<int> hospitalId { get; set; }
+        public string ImageUrl { get; set; }
+        public Nullable<int> PostId { get; set; }
+        public int ClinicId { get; set; }
+        public int DepartmentId { get; set; }
+        /// <summary>
+        /// FromUser is a non-null flag on every row.
+        /// </summary>
+        public bool FromUser { get; set; }
+    }
+}

@@ -1,0 +1,46 @@
+using System;
+
+namespace SellaLio.Model.Entities
+{
+    public partial class Sp_Reserve_GetTimeAppointments_Result
+    {
+        /// <summary>
+        /// Appointment slot rows with text dates; date and dateFa render the same day.
+        /// </summary>
+        public long id { get; set; }
+        public int clinicId { get; set; }
+        public string clinicTitle { get; set; }
+        public int doctorId { get; set; }
+        public string doctorName { get; set; }
+        public string doctorateNumber { get; set; }
+        public int reserveTypeId { get; set; }
+        public string reserveTypeTitle { get; set; }
+        public int serviceTypeId { get; set; }
+        public string serviceTypeTitle { get; set; }
+        public int shiftId { get; set; }
+        public string shiftTitle { get; set; }
+        public int weekDayId { get; set; }
+        public string weekDayTitle { get; set; }
+        public string date { get; set; }
+        public string dateFa { get; set; }
+        public string startDate { get; set; }
+        public string expiryDate { get; set; }
+        public string timeFrom { get; set; }
+        public string timeTo { get; set; }
+        public int appointmentNumber { get; set; }
+        public string trackingNumber { get; set; }
+        public int statusId { get; set; }
+        public string statusTitle { get; set; }
+        /// <summary>
+        /// expired and dayDifference are nullable and computed by the procedure; forwardDay is a
+        /// byte.
+        /// </summary>
+        public Nullable<bool> expired { get; set; }
+        public Nullable<int> dayDifference { get; set; }
+        public byte forwardDay { get; set; }
+        /// <summary>
+        /// rn is a nullable row number from the procedure, usable for ordering or paging.
+        /// </summary>
+        public Nullable<long> rn { get; set; }
+    }
+}

@@ -1,0 +1,50 @@
+using SellaLio.Domain.Models;
+using SellaLio.Domain.Security;
+using SellaLio.Model.Entities;
+using System;
+using System.Data;
+using System.Data.Entity;
+
+namespace SellaLio.Repository.Repositories
+{
+    public class EFileRepository 
+    {
+        private HealthEntities db = new HealthEntities();
+
+        private const string key = "ENCRYPTION_KEY_PLACEHOLDER";
+
+        /// <summary>
+        /// Returns a status code: 1 when no user has this id, 7 after the encoded password is
+        /// saved, 8 when any exception is thrown. Each call encodes the stored value again, so two
+        /// calls encode it twice.
+        /// </summary>
+        public int UpdatePassword(int hospitalUserId)
+        {
+            try
+            {
+                tblHISUser tblHISUser = db.tblHISUsers.Find(hospitalUserId);
+                if (tblHISUser == null)
+                {
+                    // HospitalUser Not Found
+                    return 1;
+                }
+                else
+                {
+                    string password = EncryptionHelper.EncodePassword(tblHISUser.Password, key);
+                    tblHISUser.Password = password;
+
+                    // Marks the whole entity modified, so SaveChanges writes every column of the
+                    // row.
+                    db.Entry(tblHISUser).State = EntityState.Modified;
+                    db.SaveChanges();
+                    return 7;
+                }
+
+            }
+            catch (Exception ex)
+            {
+            }
+            return 8;
+        }
+    }
+}

@@ -1,0 +1,68 @@
+using SellaLio.Domain.Models;
+using SellaLio.Model.Entities;
+using System;
+using System.Collections.Generic;
+using System.Linq;
+
+
+namespace SellaLio.Repository.Repositories
+{
+    public class ProductRepository : IProductRepository
+    {
+        private HealthEntities db = new HealthEntities();
+
+        /// <summary>
+        /// Any failure yields an empty list, so callers cannot tell an empty table from a failed
+        /// query.
+        /// </summary>
+        public IEnumerable<Product> GetAll()
+        {
+            try
+            {
+                // ToList runs the query inside the try, so database errors are caught here rather
+                // than by the caller.
+                List<Product> list = db.tblDrugs.Select(x => new Product
+                {
+                    Id = x.Id,
+                    Name = x.Name,
+                    Price = x.Code
+                }).ToList();
+
+                return list;
+            }
+            catch (Exception ex)
+            {
+            }
+            return new List<Product>();
+        }
+
+        /// <summary>
+        /// Find returns null for an unknown id, and reading item.Id then throws. The catch turns
+        /// that into a new Product with default values.
+        /// </summary>
+        public Product GetById(int id)
+        {
+            try
+            {
+                var item = db.tblDrugs.Find(id);
+                Product product = new Product
+                {
+                    Id = item.Id,
+                    Name = item.Name,
+                    Price = item.Code
+                };
+                return product;
+            }
+            catch (Exception ex)
+            {
+            }
+
+            return new Product();
+        }
+
+        public void Add(Product product)
+        {
+        }
+
+    }
+}

@@ -1,0 +1,19 @@
+using System;
+using System.Security.Cryptography;
+using System.Text;
+
+
+namespace SellaLio.WCF.Helpers
+{
+    public static class HashHelper
+    {
+        public static string HashPassword(string pass)
+        {
+            SHA1 sha1 = SHA1.Create();
+            ASCIIEncoding encoding = new ASCIIEncoding();
+            byte[] stream = null;
+            stream = sha1.ComputeHash(encoding.GetBytes(pass == null ? " " : pass));
+            return BitConverter.ToString(stream).ToLower().Replace("-", "");
+        }
+    }
+}

@@ -1,0 +1,18 @@
+using System;
+using System.Security.Cryptography;
+using System.Text;
+
+namespace SellaLio.WCF.Helpers
+{
+    public static class PasswordHelper
+    {
+        public static string HashPassword(string pass)
+        {
+            SHA1 sha1 = SHA1.Create();
+            var data = new ASCIIEncoding().GetBytes(pass==null?" ":pass);
+            var encryptedData = sha1.ComputeHash(data);
+            string md = BitConverter.ToString(encryptedData).ToLower().Replace("-", "");
+            return md;
+        }
+    }
+}

@@ -1,0 +1,9 @@
+namespace SellaLio.WCF.Models
+{
+    public class ApiResult<T>
+    {
+        public T data { get; set; }
+        public string message { get; set; }
+        public bool status { get; set; }
+    }
+}

@@ -1,0 +1,8 @@
+namespace SellaLio.WCF.Models
+{
+    public enum FileType
+    {
+        pdf,
+        png
+    }
+}

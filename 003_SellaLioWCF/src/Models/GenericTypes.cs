@@ -1,0 +1,8 @@
+using System.ComponentModel.DataAnnotations;
+
+namespace SellaLio.WCF.Models
+{
+    public class GenericTypes
+    {
+    }
+}

@@ -1,0 +1,11 @@
+using System.ComponentModel.DataAnnotations;
+using System.Runtime.Serialization;
+
+
+namespace SellaLio.WCF.Models
+{
+    [DataContract]
+    public class HomeCare : EFileSubejct
+    {
+    }
+}

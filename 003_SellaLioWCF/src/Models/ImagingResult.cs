@@ -1,0 +1,13 @@
+using System.ComponentModel.DataAnnotations;
+using System.Runtime.Serialization;
+
+namespace SellaLio.WCF.Models
+{
+    [DataContract]
+    public class ImagingResult : EFileSubejct
+    {
+        [DataMember(IsRequired = true)]
+        [Required(ErrorMessage = "{0}: فیلد الزامی است")]
+        public string Title { get; set; }
+    }
+}

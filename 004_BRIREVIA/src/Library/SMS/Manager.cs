@@ -1,0 +1,51 @@
+using BRIREVIA.SMSService;
+
+namespace BRIREVIA.Library.SMS
+{
+    public sealed class Manager
+    {
+        string _username, _password;
+        public Manager(string username, string password) {
+            _username = username;
+            _password = password;
+        }
+        /// <summary>
+        /// Opens a new service client on each call and never closes it.
+        /// </summary>
+        public double GetCredit()
+        {
+            double credit = 0;
+            SendSoapClient r = new SendSoapClient();
+            credit=r.GetCredit(_username, _password);
+            return credit;
+
+        }
+        public DeliveryStatus GetStatus(long recId)
+        {
+            SendSoapClient r = new SendSoapClient();
+            int t=r.GetDelivery(recId);
+            // Known service codes map one to one; any other code, like 100, becomes the unknown
+            // status.
+            switch (t)
+            {
+                case 0:
+                    return DeliveryStatus.ارسال_شده_به_مخابرات;
+                case 1:
+                    return DeliveryStatus.رسیده_به_گوشی;
+                case 2:
+                    return DeliveryStatus.نرسیده_به_گوشی;
+                case 3:
+                    return DeliveryStatus.خطای_مخابراتی;
+                case 5:
+                    return DeliveryStatus.خطای_نامشخص;
+                case 8:
+                    return DeliveryStatus.رسیده_به_مخابرات;
+                case 16:
+                    return DeliveryStatus.نرسیده_به_مخابرات;
+                case 100:
+                    return DeliveryStatus.نامشخص;
+            }
+            return DeliveryStatus.نامشخص;
+        }
+    }
+}

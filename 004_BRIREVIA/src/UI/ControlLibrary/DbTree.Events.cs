@@ -1,0 +1,9 @@
+using System.Windows.Forms;
+namespace BRIREVIA.UI.ControlLibrary
+{
+    partial class DbTree
+    {
+      
+       
+    }
+}

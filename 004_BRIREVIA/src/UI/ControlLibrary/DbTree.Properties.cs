@@ -1,0 +1,8 @@
+using System.Windows.Forms;
+namespace BRIREVIA.UI.ControlLibrary
+{
+    partial class DbTree
+    {
+    
+    }
+}
