@@ -62,6 +62,8 @@ namespace SellaLio.Repository.Repositories
 
         public void Add(Product product)
         {
+            db.tblDrugs.Add(new tblDrug { Name = product.Name, Code = product.Price });
+            db.SaveChanges();
         }
 
     }

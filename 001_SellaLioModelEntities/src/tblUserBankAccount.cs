@@ -1,0 +1,6 @@
+namespace SellaLio.Model.Entities
+{
+    public class tblUserBankAccount
+    {
+    }
+}

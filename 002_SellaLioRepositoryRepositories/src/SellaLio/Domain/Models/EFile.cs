@@ -1,0 +1,6 @@
+namespace SellaLio.Domain.Models
+{
+    public class EFile
+    {
+    }
+}
