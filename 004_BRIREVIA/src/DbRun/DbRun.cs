@@ -64,7 +64,7 @@ namespace DbRun
         /// Errors are never thrown. They are shown in a message box, stored in ErrorMessage and
         /// signalled through the Error event, so callers must check Successful.
         /// </summary>
-        public void DO(string query, RunMode mode, params Parameter[] parameters)
+        public void DO(string query, RunMode mode = RunMode.None, params Parameter[] parameters)
         {
             OpenConnection();
             // Cleared up front so Successful tells about this call only. ScalarResult and

@@ -1,7 +1,6 @@
 using System.ComponentModel.Design;
 using System.Drawing.Drawing2D;
 using System.Windows.Forms;
-using BRIREVIA.UI.FormLibrary;
 
 namespace BRIREVIA.UI.ControlLibrary
 {

@@ -13,6 +13,11 @@ namespace BRIREVIA.UI.MessageBox
         /// <summary>
         /// پیام حذف پرونده
         /// </summary>
-        DeleteRecord       
+        DeleteRecord,
+
+        /// <summary>
+        /// پیام حذف پرونده
+        /// </summary>
+        Delete = DeleteRecord
     }
 }

@@ -1,9 +1,6 @@
 using System.Windows.Forms;
 using BRIREVIA.UI.ControlLibrary.Validator;
-using Janus.Windows.UI.Dock;
 using BRIREVIA.UI.MessageBox;
-using BRIREVIA.Library.Old;
-using BRIREVIA.UI.ControlLibrary.Validators;
 using BRIREVIA.UI.ControlLibrary.BasicControl;
 using BRIREVIA.Library;
 
