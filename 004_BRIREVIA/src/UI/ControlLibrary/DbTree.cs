@@ -20,7 +20,7 @@ namespace BRIREVIA.UI.ControlLibrary
         private string _generalparenttext;
         private string _generalparentkey;
         private Color _generalparentcolor;
-        private string _formatcondition;
+        private string _formatcondition = "";
         private Color _formatednodeforecolor;
         private string _formatcomparevalue;
 
