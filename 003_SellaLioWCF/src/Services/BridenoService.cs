@@ -461,7 +461,8 @@ namespace SellaLio.WCF.Services
                                     result = await InsertEfileDiagnosis(subject, model as Models.DataContractModels.PatientDiagnosis);
                                     break;
                                 case 12://Dicom
-                                    result = await InsertDicomFiles(subject, model as Models.DataContractModels.DicomFile);
+                                    foreach (var dicomFile in (model as Models.DataContractModels.EFileDicomDto).DicomFiles)
+                                        result = await InsertDicomFiles(subject, dicomFile);
                                     break;
 
                             }
