@@ -6,6 +6,9 @@ Namespace My
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Public Sub New()
             MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+            ' Under Mono the SMS client's web requests complete through the synchronization context;
+            ' the WinForms one would wait for the UI thread that blocks in the request.
+            Global.System.Windows.Forms.WindowsFormsSynchronizationContext.AutoInstall = False
             Me.IsSingleInstance = False
             Me.EnableVisualStyles = True
             Me.ShutDownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
