@@ -14,7 +14,7 @@ CREATE TABLE `tblServiceLog` (
 );
 CREATE TABLE `T_SMS_Template_Group` (
   `Id` INT NOT NULL AUTO_INCREMENT,
-  `Name` VARCHAR(255) NOT NULL,
+  `Name` VARCHAR(256) NOT NULL,
   `Query` TEXT NULL,
   `Message_Template` TEXT NOT NULL,
   `Tel_Field` VARCHAR(255) NULL,
