@@ -22,10 +22,8 @@ namespace SellaLio.Tests
         public WcfEFileTests(WcfServiceFixture service)
         {
             brideno = service.Channel<IBridenoClient>("BridenoService.svc");
-            hospitalId = WcfRows.Hospital(out int terminalId);
+            user = WcfRows.HisLogin(out hospitalId);
             hospitalName = (string)WcfRows.Sql("SELECT hospitalName FROM tblHospital WHERE hospitalId = @p0", hospitalId);
-            user = new User { Username = "his-" + Guid.NewGuid(), Password = "his-pw", TerminalId = terminalId };
-            WcfRows.HisUser(user.Username, EncryptionHelper.EncodePassword("his-pw", WcfRows.Key), hospitalId);
             string unique = Guid.NewGuid().ToString("N").Substring(0, 8);
             doctorNum = "MC" + unique;
             doctorId = Convert.ToInt32(WcfRows.Sql("INSERT INTO tblDoctor (FirstName, DoctorateNum) VALUES ('Doctor', @p0)", doctorNum));
@@ -35,8 +33,6 @@ namespace SellaLio.Tests
             mobile = "0912" + new Random().Next(1000000, 9999999);
         }
 
-        static DO_CODED_TEXT Coded(string value) => new DO_CODED_TEXT { Value = value, CodedString = value, TerminologyID = "t" };
-
         T Request<T>(T model, bool withIcdCode = false) where T : EFileSubejct
         {
             model.User = user;
@@ -45,9 +41,9 @@ namespace SellaLio.Tests
             model.IcdCode = withIcdCode ? icdCode : null;
             model.Patient = new PersonInfoVO
             {
-                FirstName = "Sara", LastName = "Ahmadi", NationalCode = nationalCode, MobileNumber = mobile, Gender = Coded("1"),
+                FirstName = "Sara", LastName = "Ahmadi", NationalCode = nationalCode, MobileNumber = mobile, Gender = WcfRows.Coded("1"),
                 BirthDate = new DO_DATE { Year = 1370, Month = 1, Day = 2 },
-                LivingPlaceArea = new HighLevelAreaVO { Province = Coded("Tehran"), City = Coded("Rey") }
+                LivingPlaceArea = new HighLevelAreaVO { Province = WcfRows.Coded("Tehran"), City = WcfRows.Coded("Rey") }
             };
             model.Doctor = new HealthcareProviderVO { Identifier = new DO_IDENTIFIER { Id = doctorNum, Issuer = "i", Assigner = "a", Type = "t" } };
             return model;

@@ -114,6 +114,17 @@ namespace SellaLio.Tests
         public static int HisUser(string username, string password, int hospitalId) =>
             Convert.ToInt32(Sql("INSERT INTO tblHISUser (Name, Username, Password, HospitalId) VALUES ('HIS', @p0, @p1, @p2)", username, password, hospitalId));
 
+        // A HIS user of a new hospital, stored with its encoded password; the login that names it.
+        public static User HisLogin(out int hospitalId)
+        {
+            hospitalId = Hospital(out int terminalId);
+            var user = new User { Username = "his-" + Guid.NewGuid(), Password = "his-pw", TerminalId = terminalId };
+            HisUser(user.Username, EncryptionHelper.EncodePassword(user.Password, Key), hospitalId);
+            return user;
+        }
+
+        public static DO_CODED_TEXT Coded(string value) => new DO_CODED_TEXT { Value = value, CodedString = value, TerminologyID = "t" };
+
         // The service logs in the first HIS user named admin: make it (once) or give it a known password; its terminal.
         public static User Admin()
         {

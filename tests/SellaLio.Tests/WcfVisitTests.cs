@@ -28,9 +28,7 @@ namespace SellaLio.Tests
         public WcfVisitTests(WcfServiceFixture service)
         {
             brideno = service.Channel<IBridenoClient>("BridenoService.svc");
-            hospitalId = WcfRows.Hospital(out int terminalId);
-            user = new User { Username = "his-" + Guid.NewGuid(), Password = "his-pw", TerminalId = terminalId };
-            WcfRows.HisUser(user.Username, EncryptionHelper.EncodePassword("his-pw", WcfRows.Key), hospitalId);
+            user = WcfRows.HisLogin(out hospitalId);
             unique = Guid.NewGuid().ToString("N").Substring(0, 8);
             doctorNum = "MC" + unique;
             doctorId = Convert.ToInt32(WcfRows.Sql("INSERT INTO tblDoctor (FirstName, DoctorateNum) VALUES ('Doctor', @p0)", doctorNum));
@@ -49,13 +47,11 @@ namespace SellaLio.Tests
             mobile = "0912" + new Random().Next(1000000, 9999999);
         }
 
-        static DO_CODED_TEXT Coded(string value) => new DO_CODED_TEXT { Value = value, CodedString = value, TerminologyID = "t" };
-
         PersonInfoVO Patient() => new PersonInfoVO
         {
-            FirstName = "Reza", LastName = "Karimi", NationalCode = nationalCode, MobileNumber = mobile, Gender = Coded("1"),
+            FirstName = "Reza", LastName = "Karimi", NationalCode = nationalCode, MobileNumber = mobile, Gender = WcfRows.Coded("1"),
             BirthDate = new DO_DATE { Year = 1365, Month = 7, Day = 9 },
-            LivingPlaceArea = new HighLevelAreaVO { Province = Coded("Tehran"), City = Coded("Rey") }
+            LivingPlaceArea = new HighLevelAreaVO { Province = WcfRows.Coded("Tehran"), City = WcfRows.Coded("Rey") }
         };
 
         HealthcareProviderVO Doctor(string number) => new HealthcareProviderVO { Identifier = new DO_IDENTIFIER { Id = number, Issuer = "i", Assigner = "a", Type = "t" } };
