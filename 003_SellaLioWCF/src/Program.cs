@@ -23,6 +23,8 @@ namespace SellaLio.WCF
                 foreach (IServiceBehavior behavior in serviceType.GetCustomAttributes(typeof(IServiceBehavior), true))
                     if (!host.Description.Behaviors.Contains(behavior.GetType()))
                         host.Description.Behaviors.Add(behavior);
+                // .NET gives each call on a sessionless binding its own instance; Mono keeps one unless told.
+                host.Description.Behaviors.Find<ServiceBehaviorAttribute>().InstanceContextMode = InstanceContextMode.PerCall;
                 foreach (var endpoint in host.Description.Endpoints)
                     foreach (var operation in endpoint.Contract.Operations)
                     {

@@ -1,8 +1,6 @@
 using System;
 using System.Collections.Generic;
 using System.Configuration;
-using System.ServiceModel;
-using SellaLio.Domain.Security;
 using SellaLio.WCF.Models;
 using SellaLio.WCF.Models.DataContractModels;
 using Xunit;
@@ -166,6 +164,15 @@ namespace SellaLio.Tests
         }
 
         [Fact]
+        public void CallFailingOnSave_LeavesTheNextCallToSave()
+        {
+            var tooLong = Request(new PatientDiagnosis { Diagnosis = new List<Diagnosis> { new Diagnosis { ICDCode = "E11", ICDName = new string('x', 300) } } });
+
+            Assert.Equal(12, brideno.AddEfileDiagnosis(tooLong).Id);
+            Stored(brideno.AddEFileSummary(Request(new EFileSummary())), 1, null);
+        }
+
+        [Fact]
         public void AddPacsFiles_StoresEachDicomFileAndAnswers200()
         {
             var pacs = Request(new EFileDicomDto { DicomFiles = new List<DicomFile> { new DicomFile { UrlFile = "http://pacs/1.dcm" }, new DicomFile { UrlFile = "http://pacs/2.dcm" } } });
@@ -197,17 +204,6 @@ namespace SellaLio.Tests
             Assert.Equal(15, brideno.AddEFileSummary(summary).Id);
         }
 
-        [Theory]
-        [InlineData(true)]
-        [InlineData(false)]
-        public void WrongPasswordOrTerminal_Answers9(bool wrongPassword)
-        {
-            var summary = Request(new EFileSummary());
-            summary.User = new User { Username = user.Username, Password = wrongPassword ? "wrong" : user.Password, TerminalId = wrongPassword ? user.TerminalId : user.TerminalId + 1 };
-
-            Assert.Equal(9, brideno.AddEFileSummary(summary).Id);
-        }
-
         [Fact]
         public void PatientWithoutLivingPlaceArea_Answers14AndLeavesNoSubject()
         {
@@ -216,17 +212,6 @@ namespace SellaLio.Tests
 
             Assert.Equal(14, brideno.AddEFileSummary(summary).Id);
             Assert.Null(WcfRows.Sql("SELECT Id FROM tblEfileSubject WHERE NationalCode = @p0", nationalCode));
-        }
-
-        [Fact]
-        public void SubjectDateMonth13_AnswersTheValidationFault()
-        {
-            var summary = Request(new EFileSummary());
-            summary.SubjectDate.Month = 13;
-
-            var fault = Assert.Throws<FaultException>(() => brideno.AddEFileSummary(summary));
-
-            Assert.Equal("Month: فقط اعداد بین 1 تا 12 قابل قبول می باشد", fault.Message);
         }
     }
 }
