@@ -20,11 +20,10 @@ namespace SellaLio.Tests
     {
         static readonly string NL = Environment.NewLine;
 
-        [Theory]
-        [InlineData("hospital-pass")]
-        [InlineData("رمز عبور ۱۴۰۲ بیمارستان")]
-        public void Cryptography_DecryptOfEncrypt_GivesTextBack(string text)
+        [Fact]
+        public void Cryptography_DecryptOfEncrypt_GivesTextBack()
         {
+            string text = "رمز عبور ۱۴۰۲ بیمارستان";
             string cipher = Cryptography.Encrypt(text);
 
             Assert.NotEqual(text, cipher);

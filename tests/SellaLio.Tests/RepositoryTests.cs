@@ -1,7 +1,6 @@
 using System;
 using System.Linq;
 using SellaLio.Domain.Models;
-using SellaLio.Domain.Security;
 using SellaLio.Model.Entities;
 using SellaLio.Repository.Repositories;
 using Xunit;
@@ -75,8 +74,9 @@ namespace SellaLio.Tests
 
             Assert.Equal(7, new EFileRepository().UpdatePassword(user.Id));
 
+            // HMAC-MD5 of "secret" with the key ENCRYPTION_KEY_PLACEHOLDER
             using (var db = new HealthEntities())
-                Assert.Equal(EncryptionHelper.EncodePassword("secret", "ENCRYPTION_KEY_PLACEHOLDER"), db.tblHISUsers.Find(user.Id).Password);
+                Assert.Equal("4E-76-86-1C-BF-97-25-4C-D7-ED-0F-DB-C2-CD-99-E8", db.tblHISUsers.Find(user.Id).Password);
         }
 
         [Fact]

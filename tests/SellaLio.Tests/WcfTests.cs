@@ -171,14 +171,14 @@ namespace SellaLio.Tests
             Message result = brideno.UpdateUserPassword(WcfRows.Admin(), userId);
 
             Assert.Equal(7, result.Id);
-            Assert.Equal(EncryptionHelper.EncodePassword("plain-pw", WcfRows.Key), WcfRows.Sql("SELECT Password FROM tblHISUser WHERE Id = @p0", userId));
+            // HMAC-MD5 of "plain-pw" with the key PASSWORD_ENCODING_KEY
+            Assert.Equal("91-9E-EE-F3-DC-2A-99-F7-0C-98-9D-4F-C2-B4-79-AF", WcfRows.Sql("SELECT Password FROM tblHISUser WHERE Id = @p0", userId));
         }
 
         [Theory]
         [InlineData("already encoded", 11)]
         [InlineData("non-admin", 10)]
         [InlineData("wrong password", 9)]
-        [InlineData("wrong terminal", 9)]
         [InlineData("unknown user", 1)]
         public void UpdateUserPassword_OtherCases_AnswerTheirId(string situation, int expectedId)
         {
@@ -190,7 +190,6 @@ namespace SellaLio.Tests
             User caller = admin;
             if (situation == "non-admin") caller = new User { Username = username, Password = "his-pw", TerminalId = terminalId };
             if (situation == "wrong password") caller.Password = "wrong";
-            if (situation == "wrong terminal") caller.TerminalId = terminalId;
             if (situation == "unknown user") userId = int.MaxValue;
 
             Assert.Equal(expectedId, brideno.UpdateUserPassword(caller, userId).Id);

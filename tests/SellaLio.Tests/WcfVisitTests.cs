@@ -5,7 +5,6 @@ using System.IO;
 using System.Linq;
 using System.Threading;
 using WinForms = System.Windows.Forms;
-using SellaLio.Domain.Security;
 using SellaLio.WCF.Models;
 using SellaLio.WCF.Models.DataContractModels;
 using SellaLio.WCF.Services;
