@@ -9,14 +9,6 @@ Public Class HelpTests
     Public Sub HelpBar_HandsTheScreensPageToTheHelpViewer()
         ' The program starts in its own folder, where the build puts the help pages.
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
-        Dim forms As Form() = {New Frm_SMS_Template_Group, New Frm_SMS_Setting(Nothing), New Frm_SMS_Send}
-        For Each frm In forms
-            Dim page = Find(Of Help)(frm, "Help1").HelpFile
-            Assert.True(File.Exists(page), page)
-        Next
-        forms(1).Dispose()
-        forms(2).Dispose()
-
         ' A viewer that records the page it is given.
         Dim record = Path.GetTempFileName()
         Dim viewer = Path.Combine(Path.GetTempPath(), "help-viewer-" & Guid.NewGuid().ToString("N"))
@@ -24,15 +16,19 @@ Public Class HelpTests
         Process.Start("chmod", "+x " & viewer).WaitForExit()
         Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", viewer)
 
-        Using frm = forms(0)
-            frm.Show()
-            Raise(Find(Of Help)(frm, "Help1").Controls(0), "OnClick", EventArgs.Empty)
-        End Using
-        Dim deadline = Now.AddSeconds(10)
-        While File.ReadAllText(record) = "" AndAlso Now < deadline
-            Threading.Thread.Sleep(100)
-        End While
-        Assert.Equal("SMSTemplateListHelp.htm", File.ReadAllText(record).Trim())
+        For Each frm As Form In {New Frm_SMS_Template_Group, New Frm_SMS_Setting(Nothing), New Frm_SMS_Send}
+            Using frm
+                Dim help = Find(Of Help)(frm, "Help1")
+                Assert.True(File.Exists(help.HelpFile), help.HelpFile)
+                File.WriteAllText(record, "")
+                Raise(help.Controls(0), "OnClick", EventArgs.Empty)
+                Dim deadline = Now.AddSeconds(10)
+                While File.ReadAllText(record) = "" AndAlso Now < deadline
+                    Threading.Thread.Sleep(100)
+                End While
+                Assert.Equal(help.HelpFile, File.ReadAllText(record).Trim())
+            End Using
+        Next
     End Sub
 
 End Class
