@@ -2,6 +2,7 @@ using SellaLio.Domain.Models;
 using SellaLio.Domain.Security;
 using SellaLio.Model.Entities;
 using System;
+using System.Configuration;
 using System.Data;
 using System.Data.Entity;
 
@@ -11,7 +12,7 @@ namespace SellaLio.Repository.Repositories
     {
         private HealthEntities db = new HealthEntities();
 
-        private const string key = "ENCRYPTION_KEY_PLACEHOLDER";
+        private static readonly string key = ConfigurationManager.AppSettings["PasswordEncodingKey"];
 
         /// <summary>
         /// Returns a status code: 1 when no user has this id, 7 after the encoded password is

@@ -74,9 +74,9 @@ namespace SellaLio.Tests
 
             Assert.Equal(7, new EFileRepository().UpdatePassword(user.Id));
 
-            // HMAC-MD5 of "secret" with the key ENCRYPTION_KEY_PLACEHOLDER
+            // HMAC-MD5 of "secret" with the key test-encoding-key of the tests' settings
             using (var db = new HealthEntities())
-                Assert.Equal("4E-76-86-1C-BF-97-25-4C-D7-ED-0F-DB-C2-CD-99-E8", db.tblHISUsers.Find(user.Id).Password);
+                Assert.Equal("D3-D3-7C-D0-6C-44-3C-5B-A2-5F-3C-F0-53-8B-AC-EB", db.tblHISUsers.Find(user.Id).Password);
         }
 
         [Fact]

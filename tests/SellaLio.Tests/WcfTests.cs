@@ -203,7 +203,7 @@ namespace SellaLio.Tests
             int efileId = Convert.ToInt32(WcfRows.Sql("INSERT INTO tblEfileSubject (subjectTypeId, NationalCode) VALUES (2, '0012345678')"));
             byte[] contents = { 37, 80, 68, 70, 1, 2, 3 };
 
-            ApiResult<string> result = brideno.Upload(new InputFileViewModel { EfileId = efileId.ToString(), FolderName = "ExamResult", fileType = FileType.pdf, fileContents = contents });
+            ApiResult<string> result = brideno.Upload(new InputFileViewModel { User = WcfRows.HisLogin(out _), EfileId = efileId.ToString(), FolderName = "ExamResult", fileType = FileType.pdf, fileContents = contents });
 
             Assert.True(result.status, result.message);
             string fileUrl = (string)WcfRows.Sql("SELECT FileUrl FROM tblEfileSubject WHERE Id = @p0", efileId);
@@ -215,7 +215,7 @@ namespace SellaLio.Tests
         [Fact]
         public void Upload_UnknownEFile_AnswersStatusFalse()
         {
-            ApiResult<string> result = brideno.Upload(new InputFileViewModel { EfileId = int.MaxValue.ToString(), fileType = FileType.pdf, fileContents = new byte[] { 1 } });
+            ApiResult<string> result = brideno.Upload(new InputFileViewModel { User = WcfRows.HisLogin(out _), EfileId = int.MaxValue.ToString(), fileType = FileType.pdf, fileContents = new byte[] { 1 } });
 
             Assert.False(result.status);
             Assert.Equal("رکورد یافت نشد" + int.MaxValue, result.message);
@@ -227,7 +227,7 @@ namespace SellaLio.Tests
             string name = "only-" + Guid.NewGuid() + ".txt";
             byte[] contents = { 1, 2, 3 };
 
-            ApiResult<string> result = brideno.OnlyUploadFile(new InputFileViewModel { FileName = name, fileContents = contents });
+            ApiResult<string> result = brideno.OnlyUploadFile(new InputFileViewModel { User = WcfRows.HisLogin(out _), FileName = name, fileContents = contents });
 
             Assert.True(result.status, result.message);
             Assert.Equal(contents, File.ReadAllBytes(Path.Combine(pathFile, "Uploads", name)));
@@ -238,11 +238,28 @@ namespace SellaLio.Tests
         {
             string name = "escape-" + Guid.NewGuid() + ".txt";
 
-            ApiResult<string> result = brideno.OnlyUploadFile(new InputFileViewModel { FileName = "../" + name, fileContents = new byte[] { 1 } });
+            ApiResult<string> result = brideno.OnlyUploadFile(new InputFileViewModel { User = WcfRows.HisLogin(out _), FileName = "../" + name, fileContents = new byte[] { 1 } });
 
             Assert.False(result.status);
             Assert.Equal("نام فایل معتبر نیست", result.message);
             Assert.False(File.Exists(Path.Combine(pathFile, name)));
+        }
+
+        [Fact]
+        public void Uploads_WithAWrongPassword_AreRefusedAndWriteNoFile()
+        {
+            User user = WcfRows.HisLogin(out _);
+            user.Password = "wrong";
+            int efileId = Convert.ToInt32(WcfRows.Sql("INSERT INTO tblEfileSubject (subjectTypeId, NationalCode) VALUES (2, '0012345678')"));
+            string name = "anonymous-" + Guid.NewGuid() + ".txt";
+
+            ApiResult<string> upload = brideno.Upload(new InputFileViewModel { User = user, EfileId = efileId.ToString(), fileType = FileType.pdf, fileContents = new byte[] { 1 } });
+            ApiResult<string> onlyUpload = brideno.OnlyUploadFile(new InputFileViewModel { User = user, FileName = name, fileContents = new byte[] { 1 } });
+
+            Assert.False(upload.status);
+            Assert.Equal("اطلاعات ورود به سیستم صحیح نیست", onlyUpload.message);
+            Assert.IsType<DBNull>(WcfRows.Sql("SELECT FileUrl FROM tblEfileSubject WHERE Id = @p0", efileId));
+            Assert.False(File.Exists(Path.Combine(pathFile, "Uploads", name)));
         }
 
         [Fact]

@@ -5,6 +5,7 @@ using System.IO;
 using System.Linq;
 using System.Threading;
 using WinForms = System.Windows.Forms;
+using SellaLio.WCF.Helpers;
 using SellaLio.WCF.Models;
 using SellaLio.WCF.Models.DataContractModels;
 using SellaLio.WCF.Services;
@@ -82,6 +83,7 @@ namespace SellaLio.Tests
             Assert.Equal(1, result.Id);
             object[] patient = WcfRows.Row("SELECT u.userId, u.userName, p.firstName, p.lastName, p.phoneNumber, p.birthDay, p.CityId, r.RoleId FROM tblUser u JOIN tblUserProfile p ON p.userId = u.userId JOIN tblUserRole r ON r.UserId = u.userId WHERE u.NationalCode = @p0", nationalCode);
             Assert.Equal(new object[] { nationalCode, "Reza", "Karimi", mobile, "1365-7-9", 21, 3 }, patient.Skip(1));
+            Assert.NotEqual(PasswordHelper.HashPassword(nationalCode), WcfRows.Sql("SELECT hashedPassword FROM tblUser WHERE userId = @p0", patient[0]));
             object[] reserve = WcfRows.Row("SELECT Id, DoctorId, InsuranceId, Cost, ServiceTypeId, ReserveTypeId, ReserveDate, AppointmentId, TicketNumber, ShiftId FROM resReserveInfoTransaction WHERE UserId = @p0", patient[0]);
             Assert.Equal(new object[] { doctorId, 5, 250000L, 4, 3, new DateTime(1402, 3, 5, new PersianCalendar()), nearest, 7, shiftId }, reserve.Skip(1));
             object[] sale = WcfRows.Row("SELECT Id, UserId, PaidPrice, TypeId, ServiceTypeId FROM tblTransaction WHERE ResTransactionId = @p0", reserve[0]);
@@ -91,6 +93,13 @@ namespace SellaLio.Tests
                 WcfRows.Row("SELECT UserId, ClinicId, HospitalId, AttendingDoctorId, MedicalRecordNumber, AdmissionDateFa FROM emrAdmission WHERE ResTransactionId = @p0", reserve[0]));
             Assert.Equal(2, WcfRows.Sql("SELECT StatusId FROM resDoctorAppointment WHERE Id = @p0", nearest));
             Assert.Equal(0, WcfRows.Sql("SELECT StatusId FROM resDoctorAppointment WHERE Id = @p0", later));
+        }
+
+        [Fact]
+        public void PasswordHashes_OfDistinctPersianPasswords_Differ()
+        {
+            Assert.NotEqual(PasswordHelper.HashPassword("سلام"), PasswordHelper.HashPassword("کلید"));
+            Assert.NotEqual(HashHelper.HashPassword("سلام"), HashHelper.HashPassword("کلید"));
         }
 
         [Theory]

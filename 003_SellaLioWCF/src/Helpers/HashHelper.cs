@@ -10,7 +10,7 @@ namespace SellaLio.WCF.Helpers
         public static string HashPassword(string pass)
         {
             SHA1 sha1 = SHA1.Create();
-            ASCIIEncoding encoding = new ASCIIEncoding();
+            UTF8Encoding encoding = new UTF8Encoding();
             byte[] stream = null;
             stream = sha1.ComputeHash(encoding.GetBytes(pass == null ? " " : pass));
             return BitConverter.ToString(stream).ToLower().Replace("-", "");

@@ -9,7 +9,7 @@ namespace SellaLio.WCF.Helpers
         public static string HashPassword(string pass)
         {
             SHA1 sha1 = SHA1.Create();
-            var data = new ASCIIEncoding().GetBytes(pass==null?" ":pass);
+            var data = new UTF8Encoding().GetBytes(pass==null?" ":pass);
             var encryptedData = sha1.ComputeHash(data);
             string md = BitConverter.ToString(encryptedData).ToLower().Replace("-", "");
             return md;

@@ -25,5 +25,8 @@ namespace SellaLio.WCF.Models
         [DataMember]
         public FileType fileType { get; set; }
 
+        [DataMember]
+        public User User { get; set; }
+
     }
 }

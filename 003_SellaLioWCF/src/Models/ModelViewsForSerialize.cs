@@ -111,13 +111,13 @@ namespace SellaLio.WCF.Models
         public int? Hour { get; set; }
 
         [Required(ErrorMessage = "{0}: فیلد الزامی است")]
-        [Range(0, 60, ErrorMessage = "{0}: باید 2 رقمی و بصورت صحیح باشد")]
+        [Range(0, 59, ErrorMessage = "{0}: باید 2 رقمی و بصورت صحیح باشد")]
         [DataMember(IsRequired = true)]
         public int? Minute { get; set; }
 
 
         [Required(ErrorMessage = "{0}: فیلد الزامی است")]
-        [Range(0, 60, ErrorMessage = "{0}: باید 42 رقمی و بصورت صحیح باشد")]
+        [Range(0, 59, ErrorMessage = "{0}: باید 42 رقمی و بصورت صحیح باشد")]
         [DataMember(IsRequired = true)]
         public int? Second { get; set; }
     }

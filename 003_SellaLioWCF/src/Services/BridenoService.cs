@@ -24,7 +24,7 @@ namespace SellaLio.WCF.Services
     public class BridenoService : IBridenoService
     {
         private int _terminalId;
-        private const string key = "PASSWORD_ENCODING_KEY";
+        private static readonly string key = ConfigurationManager.AppSettings["PasswordEncodingKey"];
         private Health.HealthEntities db = new Health.HealthEntities();
         Repo.ILogRepository logRepository = new Repo.LogRepository();
         public List<Hospital> GetHospitalList()
@@ -35,7 +35,7 @@ namespace SellaLio.WCF.Services
             }
             catch (Exception ex)
             {
-
+                logRepository.AddError(ex, "GetHospitalList", "Exception Error", 0);
             }
             return null;
         }
@@ -586,7 +586,8 @@ namespace SellaLio.WCF.Services
                             var clinic = await db.resClinics.FirstOrDefaultAsync(x => x.HospitalId == hospitalId);
                             if (clinic != null)
                             {
-                                await db.resClinicDoctors.AnyAsync(x => x.ClinicId == clinic.Id && x.DoctorId == doctor.Id);
+                                if (!await db.resClinicDoctors.AnyAsync(x => x.ClinicId == clinic.Id && x.DoctorId == doctor.Id))
+                                    db.resClinicDoctors.Add(new Health.resClinicDoctor { ClinicId = clinic.Id, DoctorId = doctor.Id, IsActive = true });
                             }
                         }
 
@@ -927,7 +928,7 @@ namespace SellaLio.WCF.Services
             catch (Exception ex)
             {
                 logRepository.AddError(ex, "GetDiagnosisId", "Exception Error", model.User.TerminalId);
-                return -2;
+                throw ex;
             }
         }
 
@@ -940,7 +941,7 @@ namespace SellaLio.WCF.Services
                 string nationalCode = model.Patient.NationalCode;
                 string mobile = model.Patient.MobileNumber;
 
-                string hashedPass = HashHelper.HashPassword(nationalCode);
+                string hashedPass = HashHelper.HashPassword(RandomHelper.RandomNumber(100000000, int.MaxValue).ToString());
 
                 // create new User
                 user.NationalCode = nationalCode;
@@ -1237,7 +1238,7 @@ namespace SellaLio.WCF.Services
                     if (user == null)
                     {
                         string hashedPass = "";
-                        hashedPass = PasswordHelper.HashPassword(model.PersonInfo.NationalCode);
+                        hashedPass = PasswordHelper.HashPassword(RandomHelper.RandomNumber(100000000, int.MaxValue).ToString());
                         user = new Health.tblUser()
                         {
                             userName = model.PersonInfo.NationalCode,
@@ -1434,6 +1435,15 @@ namespace SellaLio.WCF.Services
         {
             try
             {
+                if (!Login(input.User))
+                {
+                    return new ApiResult<string>
+                    {
+                        data = "",
+                        status = false,
+                        message = "اطلاعات ورود به سیستم صحیح نیست"
+                    };
+                }
                 var _rootPath = ConfigurationManager.AppSettings["PathFile"].ToString();
                 var _uploadsFolderPath = "/Uploads/";
                 string fileName = string.Empty;
@@ -1476,6 +1486,15 @@ namespace SellaLio.WCF.Services
         {
             try
             {
+                if (!Login(input.User))
+                {
+                    return new ApiResult<string>
+                    {
+                        data = "",
+                        status = false,
+                        message = "اطلاعات ورود به سیستم صحیح نیست"
+                    };
+                }
                 Health.tblEfileSubject efile = db.tblEfileSubjects.Find(Int64.Parse(input.EfileId));
                 if (efile == null)
                 {

@@ -13,7 +13,7 @@ namespace SellaLio.WCF.Services
         [OperationContract]
         [WebInvoke(Method = "POST",
                    ResponseFormat = WebMessageFormat.Xml,
-                   BodyStyle = WebMessageBodyStyle.Bare,
+                   BodyStyle = WebMessageBodyStyle.WrappedRequest,
                    UriTemplate = "UpdateUserPassword/")]
         Task<Message> UpdateUserPassword(User user, int userId);
 
@@ -111,7 +111,7 @@ namespace SellaLio.WCF.Services
         [OperationContract]
         [WebInvoke(Method = "POST",
                ResponseFormat = WebMessageFormat.Xml,
-               BodyStyle = WebMessageBodyStyle.Bare,
+               BodyStyle = WebMessageBodyStyle.WrappedRequest,
                UriTemplate = "GetAmoozeshUrlByDiagnosis/")]
         Task<ApiResult<List<ResponsePostDiagnosisPatientViewModel>>> GetAmoozeshUrlByDiagnosis(string NationalCode, string Date ="");
 
