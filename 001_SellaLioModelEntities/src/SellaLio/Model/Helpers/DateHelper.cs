@@ -42,9 +42,10 @@ namespace SellaLio.Model.Helpers
         public static DateTime GetSqlDate()
         {
             // Takes the time from the database server's clock, not the local machine, so every
-            // client stamps records from one clock. A new context is created for each call. If the
-            // query returns no row, FirstOrDefault gives DateTime.MinValue.
-            Date = ((IObjectContextAdapter)new HealthEntities()).ObjectContext
+            // client stamps records from one clock. A new context is created and disposed for each
+            // call. If the query returns no row, FirstOrDefault gives DateTime.MinValue.
+            using (var db = new HealthEntities())
+                Date = ((IObjectContextAdapter)db).ObjectContext
       .CreateQuery<DateTime>("CurrentDateTime() ")
       .AsEnumerable()
       .FirstOrDefault();
