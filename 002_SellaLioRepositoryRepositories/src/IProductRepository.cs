@@ -10,7 +10,7 @@ namespace SellaLio.Repository.Repositories
         IEnumerable<Product> GetAll();
 
         /// <summary>
-        /// Shown implementation returns a default Product, not null, for an unknown id.
+        /// Returns null for an unknown id.
         /// </summary>
         Product GetById(int id); 
         void Add(Product product); 

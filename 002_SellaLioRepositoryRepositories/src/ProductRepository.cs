@@ -38,7 +38,7 @@ namespace SellaLio.Repository.Repositories
 
         /// <summary>
         /// Find returns null for an unknown id, and reading item.Id then throws. The catch turns
-        /// that into a new Product with default values.
+        /// that, or a database error, into null.
         /// </summary>
         public Product GetById(int id)
         {
@@ -57,7 +57,7 @@ namespace SellaLio.Repository.Repositories
             {
             }
 
-            return new Product();
+            return null;
         }
 
         public void Add(Product product)

@@ -110,13 +110,9 @@ namespace SellaLio.Tests
         }
 
         [Fact]
-        public void GetById_UnknownId_ReturnsDefaultProduct()
+        public void GetById_UnknownId_ReturnsNull()
         {
-            Product product = new ProductRepository().GetById(int.MaxValue);
-
-            Assert.Equal(0, product.Id);
-            Assert.Null(product.Name);
-            Assert.Null(product.Price);
+            Assert.Null(new ProductRepository().GetById(int.MaxValue));
         }
 
         [Fact]
