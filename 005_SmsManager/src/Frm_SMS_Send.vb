@@ -109,6 +109,9 @@ Friend Class Frm_SMS_Send
                     Catch ex As Exception
                         If MMessageBox.Show("برقراری ارتباط با سامانه پیام کوتاه مقدور نمی باشد. آیا می خواهید عملیات ارسال قطع گردد؟", "خطا", MessageBoxButtons.YesNo, MessageBoxIcon.Error) = DialogResult.Yes Then
                             breakOperation = True
+                        Else
+                            ' Already asked for this message; the question below is not repeated.
+                            Continue For
                         End If
                     End Try
 
