@@ -85,7 +85,7 @@ Public Module PublicModule
             If ptr_1 = -1 Then Exit Do
             ptr_2 = ptr_1
             ' A digit right after @ means this is not a parameter name.
-            If Not "0123456789".Contains(Query.Substring(ptr_1 + 1, 1)) Then
+            If ptr_1 + 1 < Query.Length AndAlso Not "0123456789".Contains(Query.Substring(ptr_1 + 1, 1)) Then
                 For i As Integer = ptr_1 + 1 To Query.Length - 1
                     If "ABCDEFGHIJKLMNOPQRSTUVWXYZ_0123456789".Contains(Query.Substring(i, 1).ToUpper) Then
                         ptr_2 = i
