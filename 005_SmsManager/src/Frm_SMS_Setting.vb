@@ -152,8 +152,9 @@ Friend Class Frm_SMS_Setting
                                                 New DbRun.Parameter("Tel_Field", SqlDbType.NVarChar, cmbTelField.Text))
             End If
 
-            ' Setting DialogResult closes the dialog shown with ShowDialog.
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            ' Setting DialogResult closes the dialog shown with ShowDialog; a failed save keeps it
+            ' open.
+            If db.Successful Then Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
     End Sub
 

@@ -85,4 +85,17 @@ Public Class TemplateEditorTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub OK_WhenTheSaveFails_KeepsTheDialogOpen()
+        Using frm = EditorWithQuery()
+            frm.txtName.Text = New String("n"c, 300)
+            frm.txtMessageTemplate.Text = "text"
+            frm.cmbTelField.SelectedIndex = 0
+            ' DbRun's own message, then the form's error handler.
+            OnMessageBoxes(2, DialogResult.OK)
+            frm.btnOK.PerformClick()
+            Assert.Equal(DialogResult.None, frm.DialogResult)
+        End Using
+    End Sub
+
 End Class
