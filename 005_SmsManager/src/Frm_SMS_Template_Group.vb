@@ -46,29 +46,28 @@ Friend Class Frm_SMS_Template_Group
     Private Sub grid_ColumnButtonClick(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.ColumnActionEventArgs) Handles grid.ColumnButtonClick
         If e.Column.Key.ToLower = "query" Then
             Dim spq As IDictionary(Of String, String) = Get_Query_Parameters(grid.GetValue("Query") & "")
-            If spq.Count > 0 Then
-                Dim frm As New Frm_SMS_Get_Query_Parameter_Value()
-                frm.Parameters = spq
-                If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    db.DO(grid.GetValue("Query") & "", DbRun.RunMode.Table, frm.SmS_Query_Parameters1.AsDbRunParameters)
-                    If db.Successful Then
-                        For Each row As DataRow In db.TableResult.Rows
-                            Dim msg As String = grid.GetValue("Message_Template") & ""
-                            For Each column As DataColumn In db.TableResult.Columns
-                                ' Each "<<ColumnName>>" in the template is replaced by that
-                                ' column's value in the row, and a null value becomes empty text.
-                                ' For example, "Dear <<Name>>" with Name = "Sara" gives "Dear
-                                ' Sara".
-                                msg = msg.Replace("<<" & column.ColumnName & ">>", row(column) & "")
-                            Next
-                            ' A separate DbRun is used so that db.TableResult, which is still
-                            ' being looped over, is not replaced.
-                            Dim db0 As New DbRun.DbRun(HospitalConnectionString)
-                            ' Tel_Field must name a column of the query result. One message is
-                            ' queued per result row.
-                            db0.DO("INSERT INTO [T_SMS_Ready_To_Send] ([Tel], [Message]) VALUES (@Tel, @Message)", DbRun.RunMode.Table, New DbRun.Parameter("Tel", row(grid.GetValue("Tel_Field") & "") & ""), New DbRun.Parameter("Message", msg))
+            Dim frm As New Frm_SMS_Get_Query_Parameter_Value()
+            frm.Parameters = spq
+            ' A query without parameters runs at once, without asking for values.
+            If spq.Count = 0 OrElse frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                db.DO(grid.GetValue("Query") & "", DbRun.RunMode.Table, frm.SmS_Query_Parameters1.AsDbRunParameters)
+                If db.Successful Then
+                    For Each row As DataRow In db.TableResult.Rows
+                        Dim msg As String = grid.GetValue("Message_Template") & ""
+                        For Each column As DataColumn In db.TableResult.Columns
+                            ' Each "<<ColumnName>>" in the template is replaced by that
+                            ' column's value in the row, and a null value becomes empty text.
+                            ' For example, "Dear <<Name>>" with Name = "Sara" gives "Dear
+                            ' Sara".
+                            msg = msg.Replace("<<" & column.ColumnName & ">>", row(column) & "")
                         Next
-                    End If
+                        ' A separate DbRun is used so that db.TableResult, which is still
+                        ' being looped over, is not replaced.
+                        Dim db0 As New DbRun.DbRun(HospitalConnectionString)
+                        ' Tel_Field must name a column of the query result. One message is
+                        ' queued per result row.
+                        db0.DO("INSERT INTO [T_SMS_Ready_To_Send] ([Tel], [Message]) VALUES (@Tel, @Message)", DbRun.RunMode.Table, New DbRun.Parameter("Tel", row(grid.GetValue("Tel_Field") & "") & ""), New DbRun.Parameter("Message", msg))
+                    Next
                 End If
             End If
             ' This opens whether or not any messages were queued.

@@ -8,8 +8,8 @@ Public Class TemplateListTests
     Private ReadOnly _name As String = "Template " & Guid.NewGuid().ToString("N")
     Private ReadOnly _template As String = "Dear <<Name>>, " & _name
 
-    Private Function AddTemplate() As Integer
-        Exec("INSERT INTO [T_SMS_Template_Group] ([Name], [Query], [Message_Template], [Tel_Field]) VALUES (@n, @q, @t, 'Mobile')", "n", _name, "q", Query, "t", _template)
+    Private Function AddTemplate(Optional ByVal q As String = Query) As Integer
+        Exec("INSERT INTO [T_SMS_Template_Group] ([Name], [Query], [Message_Template], [Tel_Field]) VALUES (@n, @q, @t, 'Mobile')", "n", _name, "q", q, "t", _template)
         Return CInt(Scalar("SELECT [Id] FROM [T_SMS_Template_Group] WHERE [Name] = @n", "n", _name))
     End Function
 
@@ -105,6 +105,18 @@ Public Class TemplateListTests
             Assert.Equal(2, queued)
             Assert.Equal("Dear Sara, " & _name, Scalar("SELECT [Message] FROM [T_SMS_Ready_To_Send] WHERE [Tel] = @t", "t", prefix & "1"))
             Assert.Equal("Dear Ali, " & _name, Scalar("SELECT [Message] FROM [T_SMS_Ready_To_Send] WHERE [Tel] = @t", "t", prefix & "2"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub QueryButton_WithoutParameters_QueuesAtOnce()
+        Dim tel = NewTel()
+        AddTemplate("SELECT '" & tel & "' AS Mobile, 'Sara' AS Name")
+        Dim grid As GridEX = Nothing
+        Using frm = ShowList(grid)
+            OnDialog(Of Frm_SMS_Send)(Sub(s) s.Close())
+            Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(grid.Columns("Query").Index, grid.CurrentCell.RowIndex))
+            Assert.Equal("Dear Sara, " & _name, Scalar("SELECT [Message] FROM [T_SMS_Ready_To_Send] WHERE [Tel] = @t", "t", tel))
         End Using
     End Sub
 
