@@ -190,6 +190,33 @@ namespace SellaLio.Tests
         }
 
         [Fact]
+        public void DateBox_BlankPartsKeepTheDate()
+        {
+            DateBox box = Show(new DateBox { Text = "1403/05/10" });
+            box.Text = "1403/  /";
+            Assert.Equal("10 مرداد 1403", box.FullDateString);
+        }
+
+        [Fact]
+        public void DateBox_DateValueIsTheShownPersianDate()
+        {
+            DateBox box = Show(new DateBox { DateValue = new DateTime(2024, 3, 20) });
+            Assert.Equal("1403/01/01", box.Text);
+            box.Tomorrow();
+            Assert.Equal(new DateTime(2024, 3, 21), box.DateValue);
+        }
+
+        [Theory]
+        [InlineData("1402/06/31", 7, "1402/07/30")]
+        [InlineData("1402/06/31", 12, "1402/12/29")]
+        public void DateBox_MonthCutsTheDayToItsLast(string date, int month, string expected)
+        {
+            DateBox box = Show(new DateBox { Text = date });
+            box.Month = month;
+            Assert.Equal(expected, box.Text);
+        }
+
+        [Fact]
         public void NumberBox_TypingKeepsDigitsAndOnePoint()
         {
             NumberBox box = Show(new NumberBox());

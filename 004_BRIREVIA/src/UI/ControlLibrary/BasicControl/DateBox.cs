@@ -36,15 +36,16 @@ namespace BRIREVIA.UI.ControlLibrary.BasicControl
         {
             get
             {
-                return _dateValue;
+                return new PersianCalendar().ToDateTime(_year, _month, _day, 0, 0, 0, 0).Add(_dateValue.TimeOfDay);
             }
             set
             {
                 _dateValue = value;
                 
-                _year = value.Year;
-                _month = value.Month;
-                _day = value.Day;
+                PersianCalendar pc = new PersianCalendar();
+                _year = pc.GetYear(value);
+                _month = pc.GetMonth(value);
+                _day = pc.GetDayOfMonth(value);
                 showDate();
             }
         }
@@ -121,6 +122,7 @@ namespace BRIREVIA.UI.ControlLibrary.BasicControl
             {
                 if(value < 1 || value > 12)return;
                 _month = value;
+                if(_day > monthDays())_day = monthDays();
                 showDate();
             }
         }
@@ -346,9 +348,10 @@ namespace BRIREVIA.UI.ControlLibrary.BasicControl
         private void DateBox_TextChanged(object sender, EventArgs e)
         {
             string[] dates = this.Text.Split('/');
-            int.TryParse(dates[0], out _year);
-            int.TryParse(dates[1], out _month);
-            int.TryParse(dates[2], out _day);
+            int part;
+            if(int.TryParse(dates[0], out part))_year = part;
+            if(int.TryParse(dates[1], out part))_month = part;
+            if(int.TryParse(dates[2], out part))_day = part;
         }
     }
 }
