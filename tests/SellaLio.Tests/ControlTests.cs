@@ -249,9 +249,9 @@ namespace SellaLio.Tests
             ErrorProvider errors = new ErrorProvider();
             MTextBox name = Show(new MTextBox());
             MTextBox mobile = Show(new MTextBox { Top = 30 });
-            MTextBoxValidator required = new MTextBoxValidator(components) { ControlToValidate = name, ErrorProvider = errors, ValidationMessage = "نام لازم است" };
+            MTextBoxValidator required = new MTextBoxValidator(components) { Series = 1, ControlToValidate = name, ErrorProvider = errors, ValidationMessage = "نام لازم است" };
             required.Validate += (s, e) => e.IsValid = name.Text.Trim().Length > 0;
-            MTextBoxValidator pattern = new MTextBoxValidator(components) { ControlToValidate = mobile, ErrorProvider = errors, ValidationMessage = "شماره همراه نادرست است" };
+            MTextBoxValidator pattern = new MTextBoxValidator(components) { Series = 1, ControlToValidate = mobile, ErrorProvider = errors, ValidationMessage = "شماره همراه نادرست است" };
             pattern.Validate += (s, e) => e.IsValid = Regex.IsMatch(mobile.Text, @"^09\d{9}$");
 
             Type(mobile, "0912");
@@ -262,6 +262,8 @@ namespace SellaLio.Tests
 
             Type(name, "علی");
             Type(mobile, "1234567");
+            new MTextBoxValidator(components) { Series = 2, ErrorProvider = errors }.Validate += (s, e) => e.IsValid = false;
+            Assert.False(manager.Validate(2));
             Assert.True(manager.Validate(1));
             manager.ClearValidationMessages();
             Assert.Equal("", errors.GetError(mobile));

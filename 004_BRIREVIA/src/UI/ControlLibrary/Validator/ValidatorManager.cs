@@ -43,10 +43,9 @@ namespace BRIREVIA.UI.ControlLibrary.Validator
             // container constructor.
             foreach (Component component in Container.Components)
             {
-                // Only exact MTextBoxValidator instances count; subclasses and other components
-                // are skipped. The series argument is not used, so every validator in the
-                // container is checked.
-                if (component.GetType() == typeof(MTextBoxValidator))
+                // Only exact MTextBoxValidator instances of the given series count; subclasses and
+                // other components are skipped.
+                if (component.GetType() == typeof(MTextBoxValidator) && ((MTextBoxValidator)component).Series == series)
                     isvalid = isvalid && GetIsValidPropertyOf(component);
             }
             return isvalid;
