@@ -349,6 +349,15 @@ namespace SellaLio.Tests
             Assert.Equal("", combo.Text);
         }
 
+        [Fact]
+        public void TreeCombo_ATextValueShowsItsText()
+        {
+            TreeCombo combo = Show(new TreeCombo { DisplayMember = "Name", ValueMember = "Name", ParentIDName = "ParentID" });
+            combo.DropDownDataSource = Wards();
+            combo.SelectedValue = "ریه";
+            Assert.Equal("ریه", combo.Text);
+        }
+
         static DataTable Doctors()
         {
             return Table("ValueField,TextField", new object[] { 10, "دکتر احمدی" }, new object[] { 11, "دکتر رضایی" }, new object[] { 12, "" });

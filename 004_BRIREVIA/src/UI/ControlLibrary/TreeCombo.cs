@@ -162,9 +162,10 @@ namespace BRIREVIA.UI.ControlLibrary
         {
             if (_selectedvalue != null && _dropdowndatasource != null)
             {
-                // The value is inserted unquoted, e.g. ValueMember "ID" and value 5 give "ID=5";
-                // exactly one match sets the text, otherwise it is cleared.
-                DataRow[] drs = _dropdowndatasource.Select(_valuemember + "=" + _selectedvalue.ToString());
+                // The value is inserted as a quoted string with single quotes doubled, e.g.
+                // ValueMember "ID" and value 5 give "ID='5'"; exactly one match sets the text,
+                // otherwise it is cleared.
+                DataRow[] drs = _dropdowndatasource.Select(_valuemember + "='" + _selectedvalue.ToString().Replace("'", "''") + "'");
                 if (drs.Length == 1)
                     btn.Text = drs[0][_displaymember].ToString();
                 else
