@@ -413,6 +413,16 @@ namespace SellaLio.Tests
             Assert.Equal(1, changes);
         }
 
+        [Fact]
+        public void ComboWithImage_ClosingItsFormDisposesThePopup()
+        {
+            ComboWithImage combo = Show(new ComboWithImage());
+            combo.DropDownDataSource = Doctors();
+            PopupGridUI popup = OpenGrid(combo, 0);
+            _form.Dispose();
+            Assert.True(popup.IsDisposed);
+        }
+
         // ---- DbTree ----
 
         static TreeView TreeOf(DbTree tree)

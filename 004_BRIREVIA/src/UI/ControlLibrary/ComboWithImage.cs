@@ -21,8 +21,9 @@ namespace BRIREVIA.UI.ControlLibrary
         {
             InitializeComponent();
             // Created once and reused; every close path calls Hide, not Close, so the grid and its
-            // data persist between openings.
+            // data persist between openings. It is disposed with the control.
             popup = new PopupGridUI();
+            this.Disposed += delegate { popup.Dispose(); };
             popup.Deactivate += new EventHandler(popup_Deactivate);
             popup.gridEX1.Click += new EventHandler(gridEX1_Click);
             popup.KeyPress += new KeyPressEventHandler(popup_KeyPress);
