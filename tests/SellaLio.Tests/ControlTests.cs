@@ -472,6 +472,16 @@ namespace SellaLio.Tests
             Assert.Equal("جراحی\\ارتوپدی", PathOf(tree).Text);
         }
 
+        [Fact]
+        public void DbTree_FullLoadSkipsRowsWhoseParentIsNotLoaded()
+        {
+            DbTree tree = Show(new DbTree { FullLoad = true, FormatCondition = "@ParentID", FormatCompareValue = "9", FormatedNodeForeColor = Color.Red });
+            tree.DataSource = Table("ID,ParentID,Name", new object[] { 5, 9, "ارتوپدی" }, new object[] { 1, DBNull.Value, "داخلی" }, new object[] { 6, 9, "قلب" });
+            TreeView view = TreeOf(tree);
+            Assert.Equal(new[] { "داخلی" }, Texts(view.Nodes));
+            Assert.NotEqual(Color.Red, view.Nodes[0].ForeColor);
+        }
+
         // ---- GraphBox and its settings dialog ----
 
         [Fact]

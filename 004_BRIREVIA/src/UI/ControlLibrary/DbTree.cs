@@ -580,8 +580,9 @@ namespace BRIREVIA.UI.ControlLibrary
                     {
                         // Depth-first search from the top-level nodes for the node whose Name
                         // equals this row's parent key. The parent's row must come before its
-                        // child's row in the table; otherwise no node is found and _tn still
-                        // points to the node from the previous row.
+                        // child's row in the table; otherwise no node is found, _tn stays null
+                        // and the row is left out.
+                        _tn = null;
                         Stack<TreeNode> _nodes = new Stack<TreeNode>();
                         foreach (TreeNode n in tree.Nodes)
                             _nodes.Push(n);
@@ -598,9 +599,8 @@ namespace BRIREVIA.UI.ControlLibrary
                                     _nodes.Push(n);
                         }
                     }
-                    // The colour test runs for every row, including rows whose parent was not
-                    // found, so it may recolour the previous row's node instead.
-                    if (ExpressionParse(_formatcondition, row) == _formatcomparevalue)
+                    // The colour test runs for every row whose node was added.
+                    if (_tn != null && ExpressionParse(_formatcondition, row) == _formatcomparevalue)
                         _tn.ForeColor = _formatednodeforecolor;
                 }
             }
