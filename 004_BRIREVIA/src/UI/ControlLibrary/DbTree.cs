@@ -4,6 +4,7 @@ using System.ComponentModel;
 using System.Windows.Forms;
 using System.Data;
 using System.Collections.Generic;
+using System.Linq;
 
 namespace BRIREVIA.UI.ControlLibrary
 {
@@ -39,7 +40,8 @@ namespace BRIREVIA.UI.ControlLibrary
         private string ExpressionParse(string expression, DataRow row)
         {
             string _res = expression;
-            foreach (DataColumn col in row.Table.Columns)
+            // Longer column names go first, so @ID does not replace the start of @IDName.
+            foreach (DataColumn col in row.Table.Columns.Cast<DataColumn>().OrderByDescending(c => c.ColumnName.Length))
                 if (expression.Contains("@" + col.ColumnName))
                     _res = _res.Replace("@" + col.ColumnName, row[col].ToString());
             return _res;
