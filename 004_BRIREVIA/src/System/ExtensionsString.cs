@@ -32,7 +32,7 @@ namespace System
             for (int i = s.Length - 1; i >= 0; i--)
             {
                 result = s.Substring(i, 1) + result;
-                if (i != 0 && i != s.Length - 1 && (s.Length - i) % Group == 0)
+                if (i != 0 && (s.Length - i) % Group == 0)
                     result = "," + result;
             }
             return result;
