@@ -62,9 +62,9 @@ namespace BRIREVIA.UI.ControlLibrary
             {
                 Point p = Cursor.Position;
                 Point PController = this.PointToScreen(new Point(0, 0));
-                // Bounds are inclusive on both ends, so the pixel just past the right and bottom
-                // edges still counts as inside.
-                if (p.X >= (PController.X) && p.X <= (PController.X + this.Width) && p.Y >= PController.Y && p.Y <= (PController.Y + this.Height))
+                // The left and top edges are inside; the pixel just past the right and bottom
+                // edges is outside.
+                if (p.X >= (PController.X) && p.X < (PController.X + this.Width) && p.Y >= PController.Y && p.Y < (PController.Y + this.Height))
                 {
                     // The colour only changes on a state flip, which avoids repainting on every
                     // tick while the cursor stays put.
