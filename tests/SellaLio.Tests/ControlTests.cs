@@ -190,6 +190,33 @@ namespace SellaLio.Tests
         }
 
         [Fact]
+        public void DateBox_BlankPartsKeepTheDate()
+        {
+            DateBox box = Show(new DateBox { Text = "1403/05/10" });
+            box.Text = "1403/  /";
+            Assert.Equal("10 مرداد 1403", box.FullDateString);
+        }
+
+        [Fact]
+        public void DateBox_DateValueIsTheShownPersianDate()
+        {
+            DateBox box = Show(new DateBox { DateValue = new DateTime(2024, 3, 20) });
+            Assert.Equal("1403/01/01", box.Text);
+            box.Tomorrow();
+            Assert.Equal(new DateTime(2024, 3, 21), box.DateValue);
+        }
+
+        [Theory]
+        [InlineData("1402/06/31", 7, "1402/07/30")]
+        [InlineData("1402/06/31", 12, "1402/12/29")]
+        public void DateBox_MonthCutsTheDayToItsLast(string date, int month, string expected)
+        {
+            DateBox box = Show(new DateBox { Text = date });
+            box.Month = month;
+            Assert.Equal(expected, box.Text);
+        }
+
+        [Fact]
         public void NumberBox_TypingKeepsDigitsAndOnePoint()
         {
             NumberBox box = Show(new NumberBox());
@@ -222,9 +249,9 @@ namespace SellaLio.Tests
             ErrorProvider errors = new ErrorProvider();
             MTextBox name = Show(new MTextBox());
             MTextBox mobile = Show(new MTextBox { Top = 30 });
-            MTextBoxValidator required = new MTextBoxValidator(components) { ControlToValidate = name, ErrorProvider = errors, ValidationMessage = "نام لازم است" };
+            MTextBoxValidator required = new MTextBoxValidator(components) { Series = 1, ControlToValidate = name, ErrorProvider = errors, ValidationMessage = "نام لازم است" };
             required.Validate += (s, e) => e.IsValid = name.Text.Trim().Length > 0;
-            MTextBoxValidator pattern = new MTextBoxValidator(components) { ControlToValidate = mobile, ErrorProvider = errors, ValidationMessage = "شماره همراه نادرست است" };
+            MTextBoxValidator pattern = new MTextBoxValidator(components) { Series = 1, ControlToValidate = mobile, ErrorProvider = errors, ValidationMessage = "شماره همراه نادرست است" };
             pattern.Validate += (s, e) => e.IsValid = Regex.IsMatch(mobile.Text, @"^09\d{9}$");
 
             Type(mobile, "0912");
@@ -235,6 +262,8 @@ namespace SellaLio.Tests
 
             Type(name, "علی");
             Type(mobile, "1234567");
+            new MTextBoxValidator(components) { Series = 2, ErrorProvider = errors }.Validate += (s, e) => e.IsValid = false;
+            Assert.False(manager.Validate(2));
             Assert.True(manager.Validate(1));
             manager.ClearValidationMessages();
             Assert.Equal("", errors.GetError(mobile));
@@ -320,6 +349,15 @@ namespace SellaLio.Tests
             Assert.Equal("", combo.Text);
         }
 
+        [Fact]
+        public void TreeCombo_ATextValueShowsItsText()
+        {
+            TreeCombo combo = Show(new TreeCombo { DisplayMember = "Name", ValueMember = "Name", ParentIDName = "ParentID" });
+            combo.DropDownDataSource = Wards();
+            combo.SelectedValue = "ریه";
+            Assert.Equal("ریه", combo.Text);
+        }
+
         static DataTable Doctors()
         {
             return Table("ValueField,TextField", new object[] { 10, "دکتر احمدی" }, new object[] { 11, "دکتر رضایی" }, new object[] { 12, "" });
@@ -375,6 +413,16 @@ namespace SellaLio.Tests
             Assert.Equal(1, changes);
         }
 
+        [Fact]
+        public void ComboWithImage_ClosingItsFormDisposesThePopup()
+        {
+            ComboWithImage combo = Show(new ComboWithImage());
+            combo.DropDownDataSource = Doctors();
+            PopupGridUI popup = OpenGrid(combo, 0);
+            _form.Dispose();
+            Assert.True(popup.IsDisposed);
+        }
+
         // ---- DbTree ----
 
         static TreeView TreeOf(DbTree tree)
@@ -422,6 +470,16 @@ namespace SellaLio.Tests
             view.SelectedNode = view.Nodes[0].Nodes[1].Nodes[0];
             Assert.Equal("5", tree.SelectedNodeName);
             Assert.Equal("جراحی\\ارتوپدی", PathOf(tree).Text);
+        }
+
+        [Fact]
+        public void DbTree_FullLoadSkipsRowsWhoseParentIsNotLoaded()
+        {
+            DbTree tree = Show(new DbTree { FullLoad = true, FormatCondition = "@ParentID", FormatCompareValue = "9", FormatedNodeForeColor = Color.Red });
+            tree.DataSource = Table("ID,ParentID,Name", new object[] { 5, 9, "ارتوپدی" }, new object[] { 1, DBNull.Value, "داخلی" }, new object[] { 6, 9, "قلب" });
+            TreeView view = TreeOf(tree);
+            Assert.Equal(new[] { "داخلی" }, Texts(view.Nodes));
+            Assert.NotEqual(Color.Red, view.Nodes[0].ForeColor);
         }
 
         // ---- GraphBox and its settings dialog ----

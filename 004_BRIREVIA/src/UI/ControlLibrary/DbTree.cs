@@ -4,6 +4,7 @@ using System.ComponentModel;
 using System.Windows.Forms;
 using System.Data;
 using System.Collections.Generic;
+using System.Linq;
 
 namespace BRIREVIA.UI.ControlLibrary
 {
@@ -39,7 +40,8 @@ namespace BRIREVIA.UI.ControlLibrary
         private string ExpressionParse(string expression, DataRow row)
         {
             string _res = expression;
-            foreach (DataColumn col in row.Table.Columns)
+            // Longer column names go first, so @ID does not replace the start of @IDName.
+            foreach (DataColumn col in row.Table.Columns.Cast<DataColumn>().OrderByDescending(c => c.ColumnName.Length))
                 if (expression.Contains("@" + col.ColumnName))
                     _res = _res.Replace("@" + col.ColumnName, row[col].ToString());
             return _res;
@@ -580,8 +582,9 @@ namespace BRIREVIA.UI.ControlLibrary
                     {
                         // Depth-first search from the top-level nodes for the node whose Name
                         // equals this row's parent key. The parent's row must come before its
-                        // child's row in the table; otherwise no node is found and _tn still
-                        // points to the node from the previous row.
+                        // child's row in the table; otherwise no node is found, _tn stays null
+                        // and the row is left out.
+                        _tn = null;
                         Stack<TreeNode> _nodes = new Stack<TreeNode>();
                         foreach (TreeNode n in tree.Nodes)
                             _nodes.Push(n);
@@ -598,9 +601,8 @@ namespace BRIREVIA.UI.ControlLibrary
                                     _nodes.Push(n);
                         }
                     }
-                    // The colour test runs for every row, including rows whose parent was not
-                    // found, so it may recolour the previous row's node instead.
-                    if (ExpressionParse(_formatcondition, row) == _formatcomparevalue)
+                    // The colour test runs for every row whose node was added.
+                    if (_tn != null && ExpressionParse(_formatcondition, row) == _formatcomparevalue)
                         _tn.ForeColor = _formatednodeforecolor;
                 }
             }
