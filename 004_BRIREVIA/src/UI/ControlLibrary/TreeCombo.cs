@@ -20,6 +20,7 @@ namespace BRIREVIA.UI.ControlLibrary
         {
             InitializeComponent();
             popup = new PopupTreeUI();
+            this.Disposed += delegate { popup.Dispose(); };
             popup.Deactivate += new EventHandler(popup_Deactivate);
             popup.Tree.AfterSelect += new TreeViewEventHandler(Tree_AfterSelect);
             popup.Tree.NodeMouseDoubleClick += new TreeNodeMouseClickEventHandler(Tree_NodeMouseDoubleClick);
