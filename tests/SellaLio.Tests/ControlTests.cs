@@ -470,6 +470,45 @@ namespace SellaLio.Tests
             Assert.Null(graph.Values);
         }
 
+        [Fact]
+        public void GraphBox_TakesTheTableBeforeItsColumnsAndSkipsRowsThatDoNotParse()
+        {
+            GraphBox graph = Show(new GraphBox());
+            graph.DataSource = Table("Day,Temp", new object[] { 1, "37" }, new object[] { 2, "" }, new object[] { 3, "38" });
+            graph.ArgumentAxisDataMember = "Day";
+            graph.ValueAxisDataMember = "Temp";
+            Assert.Equal(new float[] { 1, 3 }, graph.Arguments);
+            Assert.Equal(new float[] { 37, 38 }, graph.Values);
+        }
+
+        [Fact]
+        public void GraphBox_DrawsEmptyAndUnequalArrays()
+        {
+            GraphBox graph = Show(new GraphBox { ArgumentAxisDataMember = "Day", ValueAxisDataMember = "Temp", DataSource = Table("Day,Temp") });
+            Assert.Empty(graph.Arguments);
+            graph.ResetData();
+            graph.Values = new float[] { 37, 38 };
+            graph.Arguments = new float[0];
+            graph.Arguments = new float[] { 1, 2, 3 };
+            Assert.Equal(3, graph.Arguments.Length);
+        }
+
+        [Fact]
+        public void GraphBox_DrawsValuesAboveFloatPrecisionWithoutHanging()
+        {
+            var draw = System.Threading.Tasks.Task.Run(() => new GraphBox { Arguments = new float[] { 1, 2 }, Values = new float[] { 20000000, 20000003 }, AutoDetectLimitValues = true });
+            Assert.True(draw.Wait(TimeSpan.FromSeconds(10)));
+        }
+
+        [Fact]
+        public void GraphBox_DisposesTheImageItReplaces()
+        {
+            GraphBox graph = Show(new GraphBox());
+            Image old = graph.GraphImage;
+            graph.Title = "دما";
+            Assert.Throws<ArgumentException>(() => old.Width);
+        }
+
         // ---- ProgressPie, MenuButton, MenuHeader ----
 
         [Fact]
@@ -485,6 +524,28 @@ namespace SellaLio.Tests
             Assert.Same(drawn, picture.Image);
             pie.ShowLabel = false;
             Assert.False(pie.Controls.OfType<Panel>().Single().Visible);
+        }
+
+        [Fact]
+        public void ProgressPie_DisposesOldImageAndSurvivesNoRoomForThePie()
+        {
+            ProgressPie pie = Show(new ProgressPie());
+            Image old = pie.Controls.OfType<PictureBox>().Single().Image;
+            pie.Value = 30;
+            Assert.Throws<ArgumentException>(() => old.Width);
+            pie.Height = 45;
+            pie.Height = 35;
+        }
+
+        [Fact]
+        public void ProgressPie_SweepsFromMinimumAndClampsTheValue()
+        {
+            ProgressPie pie = Show(new ProgressPie { PieFillColor = Color.Red, PieEmptyColor = Color.Blue, Minimum = 50, Value = 50 });
+            Bitmap image = (Bitmap)pie.Controls.OfType<PictureBox>().Single().Image;
+            Assert.Equal(Color.Blue.ToArgb(), image.GetPixel(63, 45).ToArgb());
+            pie.Value = -50;
+            image = (Bitmap)pie.Controls.OfType<PictureBox>().Single().Image;
+            Assert.Equal(Color.Blue.ToArgb(), image.GetPixel(63, 15).ToArgb());
         }
 
         [Fact]

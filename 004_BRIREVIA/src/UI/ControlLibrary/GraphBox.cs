@@ -321,14 +321,15 @@ namespace BRIREVIA.UI.ControlLibrary
 
         /// <summary>
         /// Rebuilds both arrays from the DataSource rows, one slot per row, keeping only rows where
-        /// both the argument column and the value column parse as float. Does nothing when
-        /// DataSource is null, so arrays set directly stay in place.
+        /// both the argument column and the value column parse as float, and trims the unused
+        /// slots. Does nothing when DataSource or either column name is null, so arrays set
+        /// directly stay in place.
         /// </summary>
         public void RetrieveData()
         {
             float value, argument;
             int index = 0;
-            if (DataSource != null)
+            if (DataSource != null && _argumentAxisDataMember != null && _valueAxisDataMember != null)
             {
                 _arguments = new float[DataSource.Rows.Count];
                 _values = new float[DataSource.Rows.Count];
@@ -339,6 +340,8 @@ namespace BRIREVIA.UI.ControlLibrary
                         _values[index] = value;
                         index++;
                     }
+                Array.Resize(ref _arguments, index);
+                Array.Resize(ref _values, index);
             }
         }
 
