@@ -387,9 +387,9 @@ namespace BRIREVIA.UI.ControlLibrary
             centerStringFormat.Alignment = StringAlignment.Center;
             centerStringFormat.LineAlignment = StringAlignment.Center;
             graphic.DrawString(Title, hugeFont, titleStringBrush, titleStringRectangle, centerStringFormat);
-            // Axes, guides and points are only drawn when both arrays exist; otherwise the bitmap
-            // holds just the background and title.
-            if (Arguments != null && Values != null)
+            // Axes, guides and points are only drawn when both arrays exist and there is an
+            // argument; otherwise the bitmap holds just the background and title.
+            if (Arguments != null && Values != null && Arguments.Length > 0)
             {
                 if (ShowValues)
                 {
@@ -482,7 +482,7 @@ namespace BRIREVIA.UI.ControlLibrary
                 graphic.DrawRectangle(axisPen, contentRectangle);
                 Point lastPoint = new Point();
                 Pen pointsPen = new Pen(_valueMarkColor);
-                for (int argumentIndex = 0; argumentIndex < Arguments.Length; argumentIndex++)
+                for (int argumentIndex = 0; argumentIndex < Math.Min(Arguments.Length, Values.Length); argumentIndex++)
                 {
                     // For every point, a dashed horizontal line runs at its value across the full
                     // argument range, drawn as 2×1 dashes every 4 pixels.
