@@ -464,18 +464,21 @@ namespace BRIREVIA.UI.ControlLibrary
                 Font argumentText = new Font(this.Font.Name, 8);
                 // Ticks step by one unit from the first argument, so fractional arguments get
                 // ticks only at whole-unit offsets from the first. A wide range produces one label
-                // per unit.
-                for (float argument = _minimumArgument; argument <= _maximumArgument; argument++)
+                // per unit. The count runs in double, as a float past 2^24 stays put when 1 is
+                // added.
+                for (double tick = _minimumArgument; tick <= _maximumArgument; tick++)
                 {
+                    float argument = (float)tick;
                     graphic.DrawLine(axisPen, graphPointer.X(argument), contentRectangle.Bottom - 2, graphPointer.X(argument), contentRectangle.Bottom + 2);
                     graphic.DrawString(argument.ToString(), resultsTextFont, new SolidBrush(_axisColor), graphPointer.X(argument), graphPointer.Y(ValueAxisMinimum) + 8, centerStringFormat);
                 }
                 centerStringFormat.Alignment = StringAlignment.Near;
                 // Value ticks also step by 1. The default 0 to 100 range draws 101 labels down the
                 // left margin. Each label is right-aligned against the axis by subtracting its
-                // measured width.
-                for (float value = ValueAxisMinimum; value <= ValueAxisMaximum; value++)
+                // measured width. The count runs in double, as for the argument ticks.
+                for (double tick = ValueAxisMinimum; tick <= ValueAxisMaximum; tick++)
                 {
+                    float value = (float)tick;
                     graphic.DrawLine(axisPen, contentRectangle.Left - 2, graphPointer.Y(value), contentRectangle.Left + 2, graphPointer.Y(value));
                     graphic.DrawString(value.ToString(), resultsTextFont, new SolidBrush(_axisColor), graphPointer.X(_minimumArgument) - graphic.MeasureString(value.ToString(), resultsTextFont).Width, graphPointer.Y(value), centerStringFormat);
                 }
