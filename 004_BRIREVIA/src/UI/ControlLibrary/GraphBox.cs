@@ -45,7 +45,7 @@ namespace BRIREVIA.UI.ControlLibrary
         {
             InitializeComponent();
             // The image matches the control size at construction. Each later redraw replaces it
-            // with a bitmap of the current size.
+            // with a bitmap of the current size and disposes it.
             pictureBox1.Image = new Bitmap(this.Width, this.Height);
             RefreshGraph();
         }
@@ -287,8 +287,8 @@ namespace BRIREVIA.UI.ControlLibrary
         [Description("تصویر نمودار.")]
         public Image GraphImage
         {
-            // Returns the bitmap drawn by the last redraw. It is replaced on every property
-            // change, so a held reference stops tracking the control.
+            // Returns the bitmap drawn by the last redraw. It is replaced and disposed on every
+            // property change, so a held reference stops tracking the control.
             get { return pictureBox1.Image; }
         }
 
@@ -367,7 +367,9 @@ namespace BRIREVIA.UI.ControlLibrary
             RetrieveData();
             float titleHeight = 0;
             pictureBox1.Show();
+            Image oldImage = pictureBox1.Image;
             pictureBox1.Image = new Bitmap(this.Width, this.Height);
+            oldImage.Dispose();
             Graphics graphic = Graphics.FromImage(pictureBox1.Image);
             graphic.Clear(this.BackColor);
             // The brush runs top to bottom through the horizontal centre, so Color1 sits at the
@@ -537,6 +539,7 @@ namespace BRIREVIA.UI.ControlLibrary
                 graphic.DrawString(_argumentAxisTitle, argumentText, new SolidBrush(_axisColor), (int)this.Width / 2, this.Height - (int)graphic.MeasureString(_argumentAxisTitle, argumentText).Height - 3, centerStringFormat);
             }
             graphic.Save();
+            graphic.Dispose();
         }
 
         private void GraphBox_Paint(object sender, PaintEventArgs e)
