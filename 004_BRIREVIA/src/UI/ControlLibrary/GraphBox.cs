@@ -487,13 +487,14 @@ namespace BRIREVIA.UI.ControlLibrary
                 graphic.DrawRectangle(axisPen, contentRectangle);
                 Point lastPoint = new Point();
                 Pen pointsPen = new Pen(_valueMarkColor);
+                Brush valueLinesBrush = new SolidBrush(_valueLinesColor);
                 for (int argumentIndex = 0; argumentIndex < Math.Min(Arguments.Length, Values.Length); argumentIndex++)
                 {
                     // For every point, a dashed horizontal line runs at its value across the full
                     // argument range, drawn as 2×1 dashes every 4 pixels.
                     if (_showValueLines)
                         for (float argument = graphPointer.X(_minimumArgument); argument <= graphPointer.X(_maximumArgument); argument += 4)
-                            graphic.FillRectangle(new SolidBrush(_valueLinesColor), argument, graphPointer.Y(_values[argumentIndex]), 2, 1);
+                            graphic.FillRectangle(valueLinesBrush, argument, graphPointer.Y(_values[argumentIndex]), 2, 1);
                     // Marks are 8 pixels wide and centred on the point. The connecting line below
                     // is drawn after the mark, so it overlaps it.
                     switch (_valueMarkStyle)
@@ -520,6 +521,9 @@ namespace BRIREVIA.UI.ControlLibrary
                         graphic.DrawLine(pointsPen, lastPoint, currentPoint);
                     lastPoint = currentPoint;
                 }
+                valueLinesBrush.Dispose();
+                pointsPen.Dispose();
+                axisPen.Dispose();
                 centerStringFormat.Alignment = StringAlignment.Center;
                 centerStringFormat.LineAlignment = StringAlignment.Far;
                 // Moves the origin to the left margin at the plot's vertical centre. Offsetting by
