@@ -32,12 +32,16 @@ namespace BRIREVIA.UI.ControlLibrary
 
         private void DrawPie()
         {
-            // A zero Maximum would make the sweep divide by zero, so the old image stays in place.
-            if (_maximum != 0)
+            // A Maximum equal to Minimum would make the sweep divide by zero, and a picture box
+            // with no room for the pie cannot be drawn, so the old image stays in place.
+            if (_maximum != _minimum && pictureBox1.Width > 10 && pictureBox1.Height > 20)
             {
                 // The bitmap follows the picture box's current size, and the pie rectangle is 10
-                // pixels narrower and 20 shorter. A box under those sizes gives a negative size.
+                // pixels narrower and 20 shorter.
                 Bitmap bmp = new Bitmap(pictureBox1.Width, pictureBox1.Height);
+                // The sweep is the share of the range from Minimum that Value, held inside the
+                // range, has reached.
+                int sweep = (Math.Min(Math.Max(_value, _minimum), _maximum) - _minimum) * 360 / (_maximum - _minimum);
                 Graphics Gr;
 
                 Gr = Graphics.FromImage(bmp);
@@ -54,7 +58,7 @@ namespace BRIREVIA.UI.ControlLibrary
                     Gr.FillPie(new SolidBrush(_pieemptycolor),
                     new Rectangle(new Point(5, 9 - i), new Size(bmp.Width - 10, bmp.Height - 20)), 0, 360);
                     Gr.FillPie(new SolidBrush(_piefillcolor),
-                    new Rectangle(new Point(5, 9 - i), new Size(bmp.Width - 10, bmp.Height - 20)), 0, _value * 360 / _maximum);
+                    new Rectangle(new Point(5, 9 - i), new Size(bmp.Width - 10, bmp.Height - 20)), 0, sweep);
                 }
                 Gr.DrawEllipse(new Pen(_piebordercolor),
                 new Rectangle(new Point(5, 9) , new Size(bmp.Width - 10, bmp.Height - 20)));
@@ -62,7 +66,7 @@ namespace BRIREVIA.UI.ControlLibrary
                 Gr.FillPie(new SolidBrush(_pieemptycolor),
                     new Rectangle(new Point(5, 5), new Size(bmp.Width - 10, bmp.Height - 20)), 0, 360);
                 Gr.FillPie(new SolidBrush(_piefillcolor),
-                    new Rectangle(new Point(5, 5), new Size(bmp.Width - 10, bmp.Height - 20)), 0, _value * 360 / _maximum);
+                    new Rectangle(new Point(5, 5), new Size(bmp.Width - 10, bmp.Height - 20)), 0, sweep);
                 Gr.DrawEllipse(new Pen(_piebordercolor),
                 new Rectangle(new Point(5, 5), new Size(bmp.Width - 10, bmp.Height - 20)));
 
@@ -71,8 +75,11 @@ namespace BRIREVIA.UI.ControlLibrary
                 try
                 {
                     // Any exception from assigning the image is swallowed, and the previous image
-                    // stays.
+                    // stays. Once replaced, the previous image is disposed.
+                    Image oldImage = pictureBox1.Image;
                     pictureBox1.Image = bmp;
+                    if (oldImage != null)
+                        oldImage.Dispose();
                 }
                 catch
                 {
