@@ -43,6 +43,9 @@ namespace BRIREVIA.UI.ControlLibrary
                 // range, has reached.
                 int sweep = (Math.Min(Math.Max(_value, _minimum), _maximum) - _minimum) * 360 / (_maximum - _minimum);
                 Graphics Gr;
+                SolidBrush emptyBrush = new SolidBrush(_pieemptycolor);
+                SolidBrush fillBrush = new SolidBrush(_piefillcolor);
+                Pen borderPen = new Pen(_piebordercolor);
 
                 Gr = Graphics.FromImage(bmp);
                 // Clearing with the control's back colour blends the unpainted corners into the
@@ -55,22 +58,26 @@ namespace BRIREVIA.UI.ControlLibrary
                 // but the lower rim.
                 for (int i = 0; i < 5; i++)
                 {
-                    Gr.FillPie(new SolidBrush(_pieemptycolor),
+                    Gr.FillPie(emptyBrush,
                     new Rectangle(new Point(5, 9 - i), new Size(bmp.Width - 10, bmp.Height - 20)), 0, 360);
-                    Gr.FillPie(new SolidBrush(_piefillcolor),
+                    Gr.FillPie(fillBrush,
                     new Rectangle(new Point(5, 9 - i), new Size(bmp.Width - 10, bmp.Height - 20)), 0, sweep);
                 }
-                Gr.DrawEllipse(new Pen(_piebordercolor),
+                Gr.DrawEllipse(borderPen,
                 new Rectangle(new Point(5, 9) , new Size(bmp.Width - 10, bmp.Height - 20)));
 
-                Gr.FillPie(new SolidBrush(_pieemptycolor),
+                Gr.FillPie(emptyBrush,
                     new Rectangle(new Point(5, 5), new Size(bmp.Width - 10, bmp.Height - 20)), 0, 360);
-                Gr.FillPie(new SolidBrush(_piefillcolor),
+                Gr.FillPie(fillBrush,
                     new Rectangle(new Point(5, 5), new Size(bmp.Width - 10, bmp.Height - 20)), 0, sweep);
-                Gr.DrawEllipse(new Pen(_piebordercolor),
+                Gr.DrawEllipse(borderPen,
                 new Rectangle(new Point(5, 5), new Size(bmp.Width - 10, bmp.Height - 20)));
 
                 Gr.Save();
+                Gr.Dispose();
+                emptyBrush.Dispose();
+                fillBrush.Dispose();
+                borderPen.Dispose();
 
                 try
                 {
@@ -175,9 +182,10 @@ namespace BRIREVIA.UI.ControlLibrary
 
         private void ProgressPie_BackColorChanged(object sender, EventArgs e)
         {
-            // This only recolours the picture box. The bitmap is still cleared with the old colour
-            // until the next redraw.
+            // The picture box takes the new colour, and the pie is redrawn so the bitmap's
+            // corners are cleared with it too.
             pictureBox1.BackColor = this.BackColor;
+            DrawPie();
         }		
         #endregion
 
