@@ -45,7 +45,7 @@ namespace BRIREVIA.UI.ControlLibrary
         {
             InitializeComponent();
             // The image matches the control size at construction. Each later redraw replaces it
-            // with a bitmap of the current size.
+            // with a bitmap of the current size and disposes it.
             pictureBox1.Image = new Bitmap(this.Width, this.Height);
             RefreshGraph();
         }
@@ -287,8 +287,8 @@ namespace BRIREVIA.UI.ControlLibrary
         [Description("تصویر نمودار.")]
         public Image GraphImage
         {
-            // Returns the bitmap drawn by the last redraw. It is replaced on every property
-            // change, so a held reference stops tracking the control.
+            // Returns the bitmap drawn by the last redraw. It is replaced and disposed on every
+            // property change, so a held reference stops tracking the control.
             get { return pictureBox1.Image; }
         }
 
@@ -321,14 +321,15 @@ namespace BRIREVIA.UI.ControlLibrary
 
         /// <summary>
         /// Rebuilds both arrays from the DataSource rows, one slot per row, keeping only rows where
-        /// both the argument column and the value column parse as float. Does nothing when
-        /// DataSource is null, so arrays set directly stay in place.
+        /// both the argument column and the value column parse as float, and trims the unused
+        /// slots. Does nothing when DataSource or either column name is null, so arrays set
+        /// directly stay in place.
         /// </summary>
         public void RetrieveData()
         {
             float value, argument;
             int index = 0;
-            if (DataSource != null)
+            if (DataSource != null && _argumentAxisDataMember != null && _valueAxisDataMember != null)
             {
                 _arguments = new float[DataSource.Rows.Count];
                 _values = new float[DataSource.Rows.Count];
@@ -339,6 +340,8 @@ namespace BRIREVIA.UI.ControlLibrary
                         _values[index] = value;
                         index++;
                     }
+                Array.Resize(ref _arguments, index);
+                Array.Resize(ref _values, index);
             }
         }
 
@@ -364,7 +367,9 @@ namespace BRIREVIA.UI.ControlLibrary
             RetrieveData();
             float titleHeight = 0;
             pictureBox1.Show();
+            Image oldImage = pictureBox1.Image;
             pictureBox1.Image = new Bitmap(this.Width, this.Height);
+            oldImage.Dispose();
             Graphics graphic = Graphics.FromImage(pictureBox1.Image);
             graphic.Clear(this.BackColor);
             // The brush runs top to bottom through the horizontal centre, so Color1 sits at the
@@ -384,9 +389,9 @@ namespace BRIREVIA.UI.ControlLibrary
             centerStringFormat.Alignment = StringAlignment.Center;
             centerStringFormat.LineAlignment = StringAlignment.Center;
             graphic.DrawString(Title, hugeFont, titleStringBrush, titleStringRectangle, centerStringFormat);
-            // Axes, guides and points are only drawn when both arrays exist; otherwise the bitmap
-            // holds just the background and title.
-            if (Arguments != null && Values != null)
+            // Axes, guides and points are only drawn when both arrays exist and there is an
+            // argument; otherwise the bitmap holds just the background and title.
+            if (Arguments != null && Values != null && Arguments.Length > 0)
             {
                 if (ShowValues)
                 {
@@ -461,31 +466,35 @@ namespace BRIREVIA.UI.ControlLibrary
                 Font argumentText = new Font(this.Font.Name, 8);
                 // Ticks step by one unit from the first argument, so fractional arguments get
                 // ticks only at whole-unit offsets from the first. A wide range produces one label
-                // per unit.
-                for (float argument = _minimumArgument; argument <= _maximumArgument; argument++)
+                // per unit. The count runs in double, as a float past 2^24 stays put when 1 is
+                // added.
+                for (double tick = _minimumArgument; tick <= _maximumArgument; tick++)
                 {
+                    float argument = (float)tick;
                     graphic.DrawLine(axisPen, graphPointer.X(argument), contentRectangle.Bottom - 2, graphPointer.X(argument), contentRectangle.Bottom + 2);
                     graphic.DrawString(argument.ToString(), resultsTextFont, new SolidBrush(_axisColor), graphPointer.X(argument), graphPointer.Y(ValueAxisMinimum) + 8, centerStringFormat);
                 }
                 centerStringFormat.Alignment = StringAlignment.Near;
                 // Value ticks also step by 1. The default 0 to 100 range draws 101 labels down the
                 // left margin. Each label is right-aligned against the axis by subtracting its
-                // measured width.
-                for (float value = ValueAxisMinimum; value <= ValueAxisMaximum; value++)
+                // measured width. The count runs in double, as for the argument ticks.
+                for (double tick = ValueAxisMinimum; tick <= ValueAxisMaximum; tick++)
                 {
+                    float value = (float)tick;
                     graphic.DrawLine(axisPen, contentRectangle.Left - 2, graphPointer.Y(value), contentRectangle.Left + 2, graphPointer.Y(value));
                     graphic.DrawString(value.ToString(), resultsTextFont, new SolidBrush(_axisColor), graphPointer.X(_minimumArgument) - graphic.MeasureString(value.ToString(), resultsTextFont).Width, graphPointer.Y(value), centerStringFormat);
                 }
                 graphic.DrawRectangle(axisPen, contentRectangle);
                 Point lastPoint = new Point();
                 Pen pointsPen = new Pen(_valueMarkColor);
-                for (int argumentIndex = 0; argumentIndex < Arguments.Length; argumentIndex++)
+                Brush valueLinesBrush = new SolidBrush(_valueLinesColor);
+                for (int argumentIndex = 0; argumentIndex < Math.Min(Arguments.Length, Values.Length); argumentIndex++)
                 {
                     // For every point, a dashed horizontal line runs at its value across the full
                     // argument range, drawn as 2×1 dashes every 4 pixels.
                     if (_showValueLines)
                         for (float argument = graphPointer.X(_minimumArgument); argument <= graphPointer.X(_maximumArgument); argument += 4)
-                            graphic.FillRectangle(new SolidBrush(_valueLinesColor), argument, graphPointer.Y(_values[argumentIndex]), 2, 1);
+                            graphic.FillRectangle(valueLinesBrush, argument, graphPointer.Y(_values[argumentIndex]), 2, 1);
                     // Marks are 8 pixels wide and centred on the point. The connecting line below
                     // is drawn after the mark, so it overlaps it.
                     switch (_valueMarkStyle)
@@ -512,6 +521,9 @@ namespace BRIREVIA.UI.ControlLibrary
                         graphic.DrawLine(pointsPen, lastPoint, currentPoint);
                     lastPoint = currentPoint;
                 }
+                valueLinesBrush.Dispose();
+                pointsPen.Dispose();
+                axisPen.Dispose();
                 centerStringFormat.Alignment = StringAlignment.Center;
                 centerStringFormat.LineAlignment = StringAlignment.Far;
                 // Moves the origin to the left margin at the plot's vertical centre. Offsetting by
@@ -531,6 +543,7 @@ namespace BRIREVIA.UI.ControlLibrary
                 graphic.DrawString(_argumentAxisTitle, argumentText, new SolidBrush(_axisColor), (int)this.Width / 2, this.Height - (int)graphic.MeasureString(_argumentAxisTitle, argumentText).Height - 3, centerStringFormat);
             }
             graphic.Save();
+            graphic.Dispose();
         }
 
         private void GraphBox_Paint(object sender, PaintEventArgs e)
