@@ -1,6 +1,7 @@
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
+using System.Security;
 using System.Security.Policy;
 
 namespace BRIREVIA.XML
@@ -138,9 +139,9 @@ namespace BRIREVIA.XML
         }
         public override string ToString()
         {
-            // Name and value are written verbatim; quotes or ampersands in the value are not
+            // The name is written verbatim; quotes, ampersands and angle brackets in the value are
             // escaped.
-            return string.Format(" {0}=\"{1}\"", _name, _value);
+            return string.Format(" {0}=\"{1}\"", _name, SecurityElement.Escape(_value));
         }
         #region Properties
         [Description(""), Category("RALVIRA"), Browsable(true)]
