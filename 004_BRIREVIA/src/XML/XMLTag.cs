@@ -103,7 +103,7 @@ namespace BRIREVIA.XML
                 // A value takes precedence: when both a value and children exist, the children are
                 // not written.
                 if (!string.IsNullOrEmpty(_value))
-                    StreamOfData += _value + "</" + _name + ">" + System.Environment.NewLine;
+                    StreamOfData += System.Security.SecurityElement.Escape(_value) + "</" + _name + ">" + System.Environment.NewLine;
                 else
                     if (_tags.Count > 0)
                         StreamOfData += System.Environment.NewLine + _tags.ToString(Level + 1) + Space(Level * 4) +
