@@ -66,12 +66,12 @@ namespace DbRun
         /// </summary>
         public void DO(string query, RunMode mode = RunMode.None, params Parameter[] parameters)
         {
-            OpenConnection();
             // Cleared up front so Successful tells about this call only. ScalarResult and
             // TableResult are not cleared and can keep an earlier call's values.
             _errormessage = string.Empty;
             try
             {
+                OpenConnection();
                 SqlCommand cmd = new SqlCommand(query, con);
                 // Once a transaction has begun, SqlClient rejects any command on this connection
                 // that isn't enlisted in it.
@@ -127,10 +127,10 @@ namespace DbRun
         /// </summary>
         public void Fill(ref DataTable table, string spName, params Parameter[] parameters)
         {
-            OpenConnection();
             _errormessage = string.Empty;
             try
             {
+                OpenConnection();
                 SqlCommand cmd = new SqlCommand(spName, con);
                 cmd.CommandType = CommandType.StoredProcedure;
                 if (transactionIsActive) cmd.Transaction = tran;
@@ -158,10 +158,10 @@ namespace DbRun
         }
         public void Fill(string query, ref DataTable table, params Parameter[] parameters)
         {
-            OpenConnection();
             _errormessage = string.Empty;
             try
             {
+                OpenConnection();
                 SqlCommand cmd = new SqlCommand(query, con);
                 if (transactionIsActive) cmd.Transaction = tran;
                 if (parameters != null)
@@ -188,10 +188,10 @@ namespace DbRun
         #region Run Stored Procedure
         public void DO(RunMode mode, string spName, params Parameter[] parameters)
         {
-            OpenConnection();
             _errormessage = string.Empty;
             try
             {
+                OpenConnection();
                 SqlCommand cmd = new SqlCommand(spName, con);
                 cmd.CommandType = CommandType.StoredProcedure;
                 if (transactionIsActive) cmd.Transaction = tran;
