@@ -36,7 +36,7 @@ namespace BRIREVIA.Library.Error
             sw.Close();
         }
         /// <summary>
-        /// subject is used, while temp and error have no effect on what is sent; with empty
+        /// subject and error are used, while temp has no effect on what is sent; with empty
         /// addresses and host, the send fails and false comes back.
         /// </summary>
         public bool SendMail(string subject,string temp,Error error)
@@ -45,7 +45,7 @@ namespace BRIREVIA.Library.Error
         }
         /// <summary>
         /// Any failure, bad addresses included, is swallowed and reported only as false. SSL is
-        /// always on and the timeout is 50 seconds. The message body is never set.
+        /// always on and the timeout is 50 seconds. The message body is the error as text.
         /// </summary>
         public bool SendMail(Error error,string from,string password,string to,string subject,string smtp,int port)
         {
@@ -56,6 +56,7 @@ namespace BRIREVIA.Library.Error
                 message.From = new MailAddress(from);
                 message.Subject = subject;
                 message.To.Add(new MailAddress(to));
+                message.Body = error.GetData(ErrorDataType.Text);
 
 
                 SmtpClient client = new SmtpClient();
