@@ -51,21 +51,25 @@ namespace BRIREVIA.Library.Error
         {
             try
             {
-                MailMessage message = new MailMessage();
-                message.Priority = MailPriority.Normal;
-                message.From = new MailAddress(from);
-                message.Subject = subject;
-                message.To.Add(new MailAddress(to));
-                message.Body = error.GetData(ErrorDataType.Text);
+                using (MailMessage message = new MailMessage())
+                {
+                    message.Priority = MailPriority.Normal;
+                    message.From = new MailAddress(from);
+                    message.Subject = subject;
+                    message.To.Add(new MailAddress(to));
+                    message.Body = error.GetData(ErrorDataType.Text);
 
 
-                SmtpClient client = new SmtpClient();
-                client.Credentials = (ICredentialsByHost)new NetworkCredential(from, password);
-                client.Port = port;
-                client.Timeout = 50000;
-                client.EnableSsl = true;
-                client.Host = smtp;
-                client.Send(message);
+                    using (SmtpClient client = new SmtpClient())
+                    {
+                        client.Credentials = (ICredentialsByHost)new NetworkCredential(from, password);
+                        client.Port = port;
+                        client.Timeout = 50000;
+                        client.EnableSsl = true;
+                        client.Host = smtp;
+                        client.Send(message);
+                    }
+                }
                 return true;
             }
             catch
