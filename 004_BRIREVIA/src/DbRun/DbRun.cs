@@ -47,15 +47,19 @@ namespace DbRun
         }
         public void CommitTransaction()
         {
-            // The flag is cleared but the connection stays open; later calls reuse it and close it
-            // then.
+            // The flag is cleared, the transaction disposed and the connection closed; later calls
+            // open it again.
             tran.Commit();
             transactionIsActive = false;
+            tran.Dispose();
+            CloseConnection();
         }
         public void RollbackTransaction()
         {
             tran.Rollback();
             transactionIsActive = false;
+            tran.Dispose();
+            CloseConnection();
         }
         #endregion
 
