@@ -10,13 +10,14 @@ namespace BRIREVIA.Library.SMS
             _password = password;
         }
         /// <summary>
-        /// Opens a new service client on each call and never closes it.
+        /// Opens a new service client on each call and closes it after the call.
         /// </summary>
         public double GetCredit()
         {
             double credit = 0;
             SendSoapClient r = new SendSoapClient();
             credit=r.GetCredit(_username, _password);
+            r.Close();
             return credit;
 
         }
@@ -24,6 +25,7 @@ namespace BRIREVIA.Library.SMS
         {
             SendSoapClient r = new SendSoapClient();
             int t=r.GetDelivery(recId);
+            r.Close();
             // Known service codes map one to one; any other code, like 100, becomes the unknown
             // status.
             switch (t)
