@@ -1,5 +1,6 @@
 using System;
 using System.ComponentModel;
+using System.Security;
 
 namespace BRIREVIA.Library.Error
 {
@@ -115,16 +116,16 @@ namespace BRIREVIA.Library.Error
                     // One element on one line, with no declaration or root; several records joined
                     // together need a root element around them to form one XML document.
                     return "<Error>" +
-                        "<DateTime>" + _date + " - " + _time + "</DateTime>" +
-                        "<Module>" + _module + "</Module>" +
-                        "<Tag>" + _tag + "</Tag>" +
-                        "<User>" + _activeuser + "</User>" +
-                        "<Computer>" + _computername + "</Computer>" +
-                        "<WindowsUser>" + _windowsuser + "</WindowsUser>" +
-                        "<WindoesVersion>" + _windowsversion + "</WindoesVersion>" +
-                        "<Source>" + _source + "</Source>" +
+                        "<DateTime>" + SecurityElement.Escape(_date) + " - " + SecurityElement.Escape(_time) + "</DateTime>" +
+                        "<Module>" + SecurityElement.Escape(_module) + "</Module>" +
+                        "<Tag>" + SecurityElement.Escape(_tag) + "</Tag>" +
+                        "<User>" + SecurityElement.Escape(_activeuser) + "</User>" +
+                        "<Computer>" + SecurityElement.Escape(_computername) + "</Computer>" +
+                        "<WindowsUser>" + SecurityElement.Escape(_windowsuser) + "</WindowsUser>" +
+                        "<WindoesVersion>" + SecurityElement.Escape(_windowsversion) + "</WindoesVersion>" +
+                        "<Source>" + SecurityElement.Escape(_source) + "</Source>" +
                         "<Number>" + _number + "</Number>" +
-                        "<Message>" + _message + "</Message>" +
+                        "<Message>" + SecurityElement.Escape(_message) + "</Message>" +
                         "</Error>";
                 // Any other enum value gives an empty string.
                 default:
