@@ -106,6 +106,23 @@ namespace SellaLio.Tests
         }
 
         [Fact]
+        public void Xml_Tag_EscapesAttributeValues()
+        {
+            BRIREVIA.XML.XMLTag tag = new BRIREVIA.XML.XMLTag("Drug");
+            tag.Properties.Add("name", "\"A\" & <B>");
+
+            Assert.Equal("\"A\" & <B>", (string)System.Xml.Linq.XElement.Parse(tag.ToString(0)).Attribute("name"));
+        }
+
+        [Fact]
+        public void Xml_Tag_EscapesTextValues()
+        {
+            string xml = new BRIREVIA.XML.XMLTag("Dose", "a < b & c").ToString(0);
+
+            Assert.Equal("a < b & c", System.Xml.Linq.XElement.Parse(xml).Value);
+        }
+
+        [Fact]
         public void Xml2_Tag_RendersChildrenInline_OrOnLinesWithLevelFormatting()
         {
             BRIREVIA.XML2.XMLTag root = new BRIREVIA.XML2.XMLTag("a");
@@ -292,6 +309,26 @@ namespace SellaLio.Tests
                 // The next call clears the error.
                 db.DO("SELECT 1", RunMode.Scalar);
                 Assert.True(db.Successful);
+            }
+        }
+
+        [Fact]
+        public void UnreachableServer_IsReportedByEachCall_NotThrown()
+        {
+            using (var closer = new MessageBoxCloser())
+            {
+                DbRun.DbRun db = new DbRun.DbRun("Data Source=127.0.0.1,1;User ID=sa;Password=health;Connect Timeout=2");
+                DataTable table = new DataTable();
+
+                db.DO("SELECT 1");
+                Assert.False(db.Successful);
+                db.DO(RunMode.Scalar, "P_BriDbRun_Names");
+                Assert.False(db.Successful);
+                db.Fill(ref table, "P_BriDbRun_Names");
+                Assert.False(db.Successful);
+                db.Fill("SELECT 1", ref table);
+                Assert.False(db.Successful);
+                Assert.Equal(4, closer.Closed);
             }
         }
 
