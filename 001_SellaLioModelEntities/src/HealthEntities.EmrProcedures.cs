@@ -7,8 +7,6 @@ using System.Data.Entity.Infrastructure;
 
 namespace SellaLio.Model.Entities
 {
-    #region Partial Contexts
-
 public partial class HealthEntities : DbContext
 {
     /// <summary>
@@ -442,7 +440,4 @@ public partial class HealthEntities : DbContext
         return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<SP_EMR_GetPrescriptionFile_Result>("SP_EMR_GetPrescriptionFile", admissionIdParameter);
     }
 }
-
-    #endregion
-
 }
