@@ -15,19 +15,19 @@ namespace SellaLio.Model.Entities
         {
             // Building the parameter with typeof(string) keeps its type known even without a
             // value, which the function import needs to bind it.
-            var term1 = term != null ? new System.Data.Entity.Core.Objects.ObjectParameter("Term", term) : new System.Data.Entity.Core.Objects.ObjectParameter("Term", typeof(string));
-            var cityId1 = cityId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("CityId", cityId) : new System.Data.Entity.Core.Objects.ObjectParameter("CityId", typeof(int));
-            var categoryId1 = categoryId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("CategoryId", categoryId) : new System.Data.Entity.Core.Objects.ObjectParameter("CategoryId", typeof(int));
-            var clinicTypeId1 = clinicTypeId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ClinicTypeId", clinicTypeId) : new System.Data.Entity.Core.Objects.ObjectParameter("ClinicTypeId", typeof(int));
-            var specialityId1 = specialityId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("SpecialityId", specialityId) : new System.Data.Entity.Core.Objects.ObjectParameter("SpecialityId", typeof(int));
-            var serviceTypeId1 = serviceTypeId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ServiceTypeId", serviceTypeId) : new System.Data.Entity.Core.Objects.ObjectParameter("ServiceTypeId", typeof(int));
-            var pageNum1 = pageNum.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("PageNum", pageNum) : new System.Data.Entity.Core.Objects.ObjectParameter("PageNum", typeof(int));
-            var pageSize1 = pageSize.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("PageSize", pageSize) : new System.Data.Entity.Core.Objects.ObjectParameter("PageSize", typeof(int));
+            var termParameter = term != null ? new System.Data.Entity.Core.Objects.ObjectParameter("Term", term) : new System.Data.Entity.Core.Objects.ObjectParameter("Term", typeof(string));
+            var cityIdParameter = cityId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("CityId", cityId) : new System.Data.Entity.Core.Objects.ObjectParameter("CityId", typeof(int));
+            var categoryIdParameter = categoryId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("CategoryId", categoryId) : new System.Data.Entity.Core.Objects.ObjectParameter("CategoryId", typeof(int));
+            var clinicTypeIdParameter = clinicTypeId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ClinicTypeId", clinicTypeId) : new System.Data.Entity.Core.Objects.ObjectParameter("ClinicTypeId", typeof(int));
+            var specialityIdParameter = specialityId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("SpecialityId", specialityId) : new System.Data.Entity.Core.Objects.ObjectParameter("SpecialityId", typeof(int));
+            var serviceTypeIdParameter = serviceTypeId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ServiceTypeId", serviceTypeId) : new System.Data.Entity.Core.Objects.ObjectParameter("ServiceTypeId", typeof(int));
+            var pageNumParameter = pageNum.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("PageNum", pageNum) : new System.Data.Entity.Core.Objects.ObjectParameter("PageNum", typeof(int));
+            var pageSizeParameter = pageSize.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("PageSize", pageSize) : new System.Data.Entity.Core.Objects.ObjectParameter("PageSize", typeof(int));
 
             // The ObjectResult streams rows from an open reader and can be enumerated only once.
             // Materialise it, for example with ToList, before the context is disposed or before
             // the rows are enumerated a second time.
-            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<Sp_Reserve_SearchClinics_Result>("Sp_Reserve_SearchClinics", term1, cityId1, categoryId1, clinicTypeId1, specialityId1, serviceTypeId1, pageNum1, pageSize1);
+            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<Sp_Reserve_SearchClinics_Result>("Sp_Reserve_SearchClinics", termParameter, cityIdParameter, categoryIdParameter, clinicTypeIdParameter, specialityIdParameter, serviceTypeIdParameter, pageNumParameter, pageSizeParameter);
         }
 
         /// <summary>
@@ -37,24 +37,24 @@ namespace SellaLio.Model.Entities
         /// </summary>
         public virtual System.Data.Entity.Core.Objects.ObjectResult<Sp_Reserve_SearchDoctors_Result> Sp_Reserve_SearchDoctors(string term, Nullable<int> clinicId, string specialityId, Nullable<int> departmentId, Nullable<int> serviceTypeId, Nullable<int> userId, Nullable<int> cityId, Nullable<System.DateTime> appoinmentDate, Nullable<int> pageSize, Nullable<int> pageNumber, Nullable<bool> onlyStats)
         {
-            var term1 = term != null ? new System.Data.Entity.Core.Objects.ObjectParameter("Term", term) : new System.Data.Entity.Core.Objects.ObjectParameter("Term", typeof(string));
-            var clinicId1 = clinicId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ClinicId", clinicId) : new System.Data.Entity.Core.Objects.ObjectParameter("ClinicId", typeof(int));
-            var specialityId1 = specialityId != null ? new System.Data.Entity.Core.Objects.ObjectParameter("SpecialityId", specialityId) : new System.Data.Entity.Core.Objects.ObjectParameter("SpecialityId", typeof(string));
-            var departmentId1 = departmentId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("DepartmentId", departmentId) : new System.Data.Entity.Core.Objects.ObjectParameter("DepartmentId", typeof(int));
-            var serviceTypeId1 = serviceTypeId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ServiceTypeId", serviceTypeId) : new System.Data.Entity.Core.Objects.ObjectParameter("ServiceTypeId", typeof(int));
-            var userId1 = userId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("UserId", userId) : new System.Data.Entity.Core.Objects.ObjectParameter("UserId", typeof(int));
-            var cityId1 = cityId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("CityId", cityId) : new System.Data.Entity.Core.Objects.ObjectParameter("CityId", typeof(int));
+            var termParameter = term != null ? new System.Data.Entity.Core.Objects.ObjectParameter("Term", term) : new System.Data.Entity.Core.Objects.ObjectParameter("Term", typeof(string));
+            var clinicIdParameter = clinicId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ClinicId", clinicId) : new System.Data.Entity.Core.Objects.ObjectParameter("ClinicId", typeof(int));
+            var specialityIdParameter = specialityId != null ? new System.Data.Entity.Core.Objects.ObjectParameter("SpecialityId", specialityId) : new System.Data.Entity.Core.Objects.ObjectParameter("SpecialityId", typeof(string));
+            var departmentIdParameter = departmentId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("DepartmentId", departmentId) : new System.Data.Entity.Core.Objects.ObjectParameter("DepartmentId", typeof(int));
+            var serviceTypeIdParameter = serviceTypeId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ServiceTypeId", serviceTypeId) : new System.Data.Entity.Core.Objects.ObjectParameter("ServiceTypeId", typeof(int));
+            var userIdParameter = userId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("UserId", userId) : new System.Data.Entity.Core.Objects.ObjectParameter("UserId", typeof(int));
+            var cityIdParameter = cityId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("CityId", cityId) : new System.Data.Entity.Core.Objects.ObjectParameter("CityId", typeof(int));
             // The parameter name keeps the spelling "AppoinmentDate" because it must match the
             // name declared on the function import. Correcting it here alone would stop it
             // binding.
-            var appoinmentDate1 = appoinmentDate.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("AppoinmentDate", appoinmentDate) : new System.Data.Entity.Core.Objects.ObjectParameter("AppoinmentDate", typeof(System.DateTime));
-            var pageSize1 = pageSize.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("PageSize", pageSize) : new System.Data.Entity.Core.Objects.ObjectParameter("PageSize", typeof(int));
-            var pageNumber1 = pageNumber.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("PageNumber", pageNumber) : new System.Data.Entity.Core.Objects.ObjectParameter("PageNumber", typeof(int));
-            var onlyStats1 = onlyStats.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("OnlyStats", onlyStats) : new System.Data.Entity.Core.Objects.ObjectParameter("OnlyStats", typeof(bool));
+            var appoinmentDateParameter = appoinmentDate.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("AppoinmentDate", appoinmentDate) : new System.Data.Entity.Core.Objects.ObjectParameter("AppoinmentDate", typeof(System.DateTime));
+            var pageSizeParameter = pageSize.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("PageSize", pageSize) : new System.Data.Entity.Core.Objects.ObjectParameter("PageSize", typeof(int));
+            var pageNumberParameter = pageNumber.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("PageNumber", pageNumber) : new System.Data.Entity.Core.Objects.ObjectParameter("PageNumber", typeof(int));
+            var onlyStatsParameter = onlyStats.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("OnlyStats", onlyStats) : new System.Data.Entity.Core.Objects.ObjectParameter("OnlyStats", typeof(bool));
 
             // Parameters are matched to the function import by name, so each ObjectParameter name
             // must stay identical to the model's parameter name.
-            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<Sp_Reserve_SearchDoctors_Result>("Sp_Reserve_SearchDoctors", term1, clinicId1, specialityId1, departmentId1, serviceTypeId1, userId1, cityId1, appoinmentDate1, pageSize1, pageNumber1, onlyStats1);
+            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<Sp_Reserve_SearchDoctors_Result>("Sp_Reserve_SearchDoctors", termParameter, clinicIdParameter, specialityIdParameter, departmentIdParameter, serviceTypeIdParameter, userIdParameter, cityIdParameter, appoinmentDateParameter, pageSizeParameter, pageNumberParameter, onlyStatsParameter);
         }
 
         /// <summary>
@@ -64,12 +64,12 @@ namespace SellaLio.Model.Entities
         /// </summary>
         public virtual int Sp_Reserve_UpdateAppointmentListStatus(Nullable<int> clinicId, Nullable<int> doctorId, Nullable<System.DateTime> appointmentDate, Nullable<int> statusId)
         {
-            var clinicId1 = clinicId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ClinicId", clinicId) : new System.Data.Entity.Core.Objects.ObjectParameter("ClinicId", typeof(int));
-            var doctorId1 = doctorId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("DoctorId", doctorId) : new System.Data.Entity.Core.Objects.ObjectParameter("DoctorId", typeof(int));
-            var appointmentDate1 = appointmentDate.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("AppointmentDate", appointmentDate) : new System.Data.Entity.Core.Objects.ObjectParameter("AppointmentDate", typeof(System.DateTime));
-            var statusId1 = statusId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("StatusId", statusId) : new System.Data.Entity.Core.Objects.ObjectParameter("StatusId", typeof(int));
+            var clinicIdParameter = clinicId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ClinicId", clinicId) : new System.Data.Entity.Core.Objects.ObjectParameter("ClinicId", typeof(int));
+            var doctorIdParameter = doctorId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("DoctorId", doctorId) : new System.Data.Entity.Core.Objects.ObjectParameter("DoctorId", typeof(int));
+            var appointmentDateParameter = appointmentDate.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("AppointmentDate", appointmentDate) : new System.Data.Entity.Core.Objects.ObjectParameter("AppointmentDate", typeof(System.DateTime));
+            var statusIdParameter = statusId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("StatusId", statusId) : new System.Data.Entity.Core.Objects.ObjectParameter("StatusId", typeof(int));
 
-            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction("Sp_Reserve_UpdateAppointmentListStatus", clinicId1, doctorId1, appointmentDate1, statusId1);
+            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction("Sp_Reserve_UpdateAppointmentListStatus", clinicIdParameter, doctorIdParameter, appointmentDateParameter, statusIdParameter);
         }
 
         /// <summary>
@@ -78,10 +78,10 @@ namespace SellaLio.Model.Entities
         /// </summary>
         public virtual int Sp_Reserve_UpdateDoctorAppointmentStatus(Nullable<long> appointmentId, Nullable<int> statusId)
         {
-            var appointmentId1 = appointmentId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("AppointmentId", appointmentId) : new System.Data.Entity.Core.Objects.ObjectParameter("AppointmentId", typeof(long));
-            var statusId1 = statusId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("StatusId", statusId) : new System.Data.Entity.Core.Objects.ObjectParameter("StatusId", typeof(int));
+            var appointmentIdParameter = appointmentId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("AppointmentId", appointmentId) : new System.Data.Entity.Core.Objects.ObjectParameter("AppointmentId", typeof(long));
+            var statusIdParameter = statusId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("StatusId", statusId) : new System.Data.Entity.Core.Objects.ObjectParameter("StatusId", typeof(int));
 
-            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction("Sp_Reserve_UpdateDoctorAppointmentStatus", appointmentId1, statusId1);
+            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction("Sp_Reserve_UpdateDoctorAppointmentStatus", appointmentIdParameter, statusIdParameter);
         }
 
         /// <summary>
@@ -91,13 +91,13 @@ namespace SellaLio.Model.Entities
         /// </summary>
         public virtual System.Data.Entity.Core.Objects.ObjectResult<Sp_Reserve_UpdateReserveTicketNumbers_Result> Sp_Reserve_UpdateReserveTicketNumbers(Nullable<int> clinicId, Nullable<int> doctorId, Nullable<int> shiftId, Nullable<System.DateTime> reserveDate, Nullable<byte> reserveTypeId)
         {
-            var clinicId1 = clinicId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ClinicId", clinicId) : new System.Data.Entity.Core.Objects.ObjectParameter("ClinicId", typeof(int));
-            var doctorId1 = doctorId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("DoctorId", doctorId) : new System.Data.Entity.Core.Objects.ObjectParameter("DoctorId", typeof(int));
-            var shiftId1 = shiftId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ShiftId", shiftId) : new System.Data.Entity.Core.Objects.ObjectParameter("ShiftId", typeof(int));
-            var reserveDate1 = reserveDate.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ReserveDate", reserveDate) : new System.Data.Entity.Core.Objects.ObjectParameter("ReserveDate", typeof(System.DateTime));
-            var reserveTypeId1 = reserveTypeId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ReserveTypeId", reserveTypeId) : new System.Data.Entity.Core.Objects.ObjectParameter("ReserveTypeId", typeof(byte));
+            var clinicIdParameter = clinicId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ClinicId", clinicId) : new System.Data.Entity.Core.Objects.ObjectParameter("ClinicId", typeof(int));
+            var doctorIdParameter = doctorId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("DoctorId", doctorId) : new System.Data.Entity.Core.Objects.ObjectParameter("DoctorId", typeof(int));
+            var shiftIdParameter = shiftId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ShiftId", shiftId) : new System.Data.Entity.Core.Objects.ObjectParameter("ShiftId", typeof(int));
+            var reserveDateParameter = reserveDate.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ReserveDate", reserveDate) : new System.Data.Entity.Core.Objects.ObjectParameter("ReserveDate", typeof(System.DateTime));
+            var reserveTypeIdParameter = reserveTypeId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ReserveTypeId", reserveTypeId) : new System.Data.Entity.Core.Objects.ObjectParameter("ReserveTypeId", typeof(byte));
 
-            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<Sp_Reserve_UpdateReserveTicketNumbers_Result>("Sp_Reserve_UpdateReserveTicketNumbers", clinicId1, doctorId1, shiftId1, reserveDate1, reserveTypeId1);
+            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<Sp_Reserve_UpdateReserveTicketNumbers_Result>("Sp_Reserve_UpdateReserveTicketNumbers", clinicIdParameter, doctorIdParameter, shiftIdParameter, reserveDateParameter, reserveTypeIdParameter);
         }
 
         /// <summary>
@@ -106,9 +106,9 @@ namespace SellaLio.Model.Entities
         /// </summary>
         public virtual System.Data.Entity.Core.Objects.ObjectResult<Sp_Search_Result> Sp_Search(string term)
         {
-            var term1 = term != null ? new System.Data.Entity.Core.Objects.ObjectParameter("term", term) : new System.Data.Entity.Core.Objects.ObjectParameter("term", typeof(string));
+            var termParameter = term != null ? new System.Data.Entity.Core.Objects.ObjectParameter("term", term) : new System.Data.Entity.Core.Objects.ObjectParameter("term", typeof(string));
 
-            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<Sp_Search_Result>("Sp_Search", term1);
+            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<Sp_Search_Result>("Sp_Search", termParameter);
         }
 
         /// <summary>
@@ -117,11 +117,11 @@ namespace SellaLio.Model.Entities
         /// </summary>
         public virtual int Sp_SearchConsultants(string term, Nullable<int> provinceId, Nullable<int> subjectId)
         {
-            var term1 = term != null ? new System.Data.Entity.Core.Objects.ObjectParameter("Term", term) : new System.Data.Entity.Core.Objects.ObjectParameter("Term", typeof(string));
-            var provinceId1 = provinceId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ProvinceId", provinceId) : new System.Data.Entity.Core.Objects.ObjectParameter("ProvinceId", typeof(int));
-            var subjectId1 = subjectId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("SubjectId", subjectId) : new System.Data.Entity.Core.Objects.ObjectParameter("SubjectId", typeof(int));
+            var termParameter = term != null ? new System.Data.Entity.Core.Objects.ObjectParameter("Term", term) : new System.Data.Entity.Core.Objects.ObjectParameter("Term", typeof(string));
+            var provinceIdParameter = provinceId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ProvinceId", provinceId) : new System.Data.Entity.Core.Objects.ObjectParameter("ProvinceId", typeof(int));
+            var subjectIdParameter = subjectId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("SubjectId", subjectId) : new System.Data.Entity.Core.Objects.ObjectParameter("SubjectId", typeof(int));
 
-            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction("Sp_SearchConsultants", term1, provinceId1, subjectId1);
+            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction("Sp_SearchConsultants", termParameter, provinceIdParameter, subjectIdParameter);
         }
 
         /// <summary>
@@ -130,23 +130,23 @@ namespace SellaLio.Model.Entities
         /// </summary>
         public virtual System.Data.Entity.Core.Objects.ObjectResult<Sp_SearchHospitalPatients_Result> Sp_SearchHospitalPatients(Nullable<int> hospitalId, string searchTerm, Nullable<System.DateTime> startDate, Nullable<System.DateTime> endDate, Nullable<int> provinceId, Nullable<int> cityId, Nullable<bool> surgery, string iCDCode, Nullable<System.DateTime> birthDateFrom, Nullable<System.DateTime> birthDateTo, Nullable<System.DateTime> admissionFrom, Nullable<System.DateTime> admissionTo, Nullable<System.DateTime> dischargeFrom, Nullable<System.DateTime> dischargeTo)
         {
-            var hospitalId1 = hospitalId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("HospitalId", hospitalId) : new System.Data.Entity.Core.Objects.ObjectParameter("HospitalId", typeof(int));
-            var searchTerm1 = searchTerm != null ? new System.Data.Entity.Core.Objects.ObjectParameter("SearchTerm", searchTerm) : new System.Data.Entity.Core.Objects.ObjectParameter("SearchTerm", typeof(string));
-            var startDate1 = startDate.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("StartDate", startDate) : new System.Data.Entity.Core.Objects.ObjectParameter("StartDate", typeof(System.DateTime));
-            var endDate1 = endDate.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("EndDate", endDate) : new System.Data.Entity.Core.Objects.ObjectParameter("EndDate", typeof(System.DateTime));
-            var provinceId1 = provinceId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ProvinceId", provinceId) : new System.Data.Entity.Core.Objects.ObjectParameter("ProvinceId", typeof(int));
-            var cityId1 = cityId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("CityId", cityId) : new System.Data.Entity.Core.Objects.ObjectParameter("CityId", typeof(int));
-            var surgery1 = surgery.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("Surgery", surgery) : new System.Data.Entity.Core.Objects.ObjectParameter("Surgery", typeof(bool));
+            var hospitalIdParameter = hospitalId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("HospitalId", hospitalId) : new System.Data.Entity.Core.Objects.ObjectParameter("HospitalId", typeof(int));
+            var searchTermParameter = searchTerm != null ? new System.Data.Entity.Core.Objects.ObjectParameter("SearchTerm", searchTerm) : new System.Data.Entity.Core.Objects.ObjectParameter("SearchTerm", typeof(string));
+            var startDateParameter = startDate.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("StartDate", startDate) : new System.Data.Entity.Core.Objects.ObjectParameter("StartDate", typeof(System.DateTime));
+            var endDateParameter = endDate.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("EndDate", endDate) : new System.Data.Entity.Core.Objects.ObjectParameter("EndDate", typeof(System.DateTime));
+            var provinceIdParameter = provinceId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ProvinceId", provinceId) : new System.Data.Entity.Core.Objects.ObjectParameter("ProvinceId", typeof(int));
+            var cityIdParameter = cityId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("CityId", cityId) : new System.Data.Entity.Core.Objects.ObjectParameter("CityId", typeof(int));
+            var surgeryParameter = surgery.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("Surgery", surgery) : new System.Data.Entity.Core.Objects.ObjectParameter("Surgery", typeof(bool));
             // iCDCode is a string, so null and empty string are different inputs to the procedure.
-            var iCDCode1 = iCDCode != null ? new System.Data.Entity.Core.Objects.ObjectParameter("ICDCode", iCDCode) : new System.Data.Entity.Core.Objects.ObjectParameter("ICDCode", typeof(string));
-            var birthDateFrom1 = birthDateFrom.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("BirthDateFrom", birthDateFrom) : new System.Data.Entity.Core.Objects.ObjectParameter("BirthDateFrom", typeof(System.DateTime));
-            var birthDateTo1 = birthDateTo.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("BirthDateTo", birthDateTo) : new System.Data.Entity.Core.Objects.ObjectParameter("BirthDateTo", typeof(System.DateTime));
-            var admissionFrom1 = admissionFrom.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("AdmissionFrom", admissionFrom) : new System.Data.Entity.Core.Objects.ObjectParameter("AdmissionFrom", typeof(System.DateTime));
-            var admissionTo1 = admissionTo.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("AdmissionTo", admissionTo) : new System.Data.Entity.Core.Objects.ObjectParameter("AdmissionTo", typeof(System.DateTime));
-            var dischargeFrom1 = dischargeFrom.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("DischargeFrom", dischargeFrom) : new System.Data.Entity.Core.Objects.ObjectParameter("DischargeFrom", typeof(System.DateTime));
-            var dischargeTo1 = dischargeTo.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("DischargeTo", dischargeTo) : new System.Data.Entity.Core.Objects.ObjectParameter("DischargeTo", typeof(System.DateTime));
+            var iCDCodeParameter = iCDCode != null ? new System.Data.Entity.Core.Objects.ObjectParameter("ICDCode", iCDCode) : new System.Data.Entity.Core.Objects.ObjectParameter("ICDCode", typeof(string));
+            var birthDateFromParameter = birthDateFrom.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("BirthDateFrom", birthDateFrom) : new System.Data.Entity.Core.Objects.ObjectParameter("BirthDateFrom", typeof(System.DateTime));
+            var birthDateToParameter = birthDateTo.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("BirthDateTo", birthDateTo) : new System.Data.Entity.Core.Objects.ObjectParameter("BirthDateTo", typeof(System.DateTime));
+            var admissionFromParameter = admissionFrom.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("AdmissionFrom", admissionFrom) : new System.Data.Entity.Core.Objects.ObjectParameter("AdmissionFrom", typeof(System.DateTime));
+            var admissionToParameter = admissionTo.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("AdmissionTo", admissionTo) : new System.Data.Entity.Core.Objects.ObjectParameter("AdmissionTo", typeof(System.DateTime));
+            var dischargeFromParameter = dischargeFrom.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("DischargeFrom", dischargeFrom) : new System.Data.Entity.Core.Objects.ObjectParameter("DischargeFrom", typeof(System.DateTime));
+            var dischargeToParameter = dischargeTo.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("DischargeTo", dischargeTo) : new System.Data.Entity.Core.Objects.ObjectParameter("DischargeTo", typeof(System.DateTime));
 
-            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<Sp_SearchHospitalPatients_Result>("Sp_SearchHospitalPatients", hospitalId1, searchTerm1, startDate1, endDate1, provinceId1, cityId1, surgery1, iCDCode1, birthDateFrom1, birthDateTo1, admissionFrom1, admissionTo1, dischargeFrom1, dischargeTo1);
+            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<Sp_SearchHospitalPatients_Result>("Sp_SearchHospitalPatients", hospitalIdParameter, searchTermParameter, startDateParameter, endDateParameter, provinceIdParameter, cityIdParameter, surgeryParameter, iCDCodeParameter, birthDateFromParameter, birthDateToParameter, admissionFromParameter, admissionToParameter, dischargeFromParameter, dischargeToParameter);
         }
 
         /// <summary>
@@ -154,10 +154,10 @@ namespace SellaLio.Model.Entities
         /// </summary>
         public virtual System.Data.Entity.Core.Objects.ObjectResult<Sp_SearchNews_Result> Sp_SearchNews(string term, Nullable<int> hospitalId)
         {
-            var term1 = term != null ? new System.Data.Entity.Core.Objects.ObjectParameter("term", term) : new System.Data.Entity.Core.Objects.ObjectParameter("term", typeof(string));
-            var hospitalId1 = hospitalId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("HospitalId", hospitalId) : new System.Data.Entity.Core.Objects.ObjectParameter("HospitalId", typeof(int));
+            var termParameter = term != null ? new System.Data.Entity.Core.Objects.ObjectParameter("term", term) : new System.Data.Entity.Core.Objects.ObjectParameter("term", typeof(string));
+            var hospitalIdParameter = hospitalId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("HospitalId", hospitalId) : new System.Data.Entity.Core.Objects.ObjectParameter("HospitalId", typeof(int));
 
-            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<Sp_SearchNews_Result>("Sp_SearchNews", term1, hospitalId1);
+            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<Sp_SearchNews_Result>("Sp_SearchNews", termParameter, hospitalIdParameter);
         }
 
         /// <summary>
@@ -166,10 +166,10 @@ namespace SellaLio.Model.Entities
         /// </summary>
         public virtual System.Data.Entity.Core.Objects.ObjectResult<Sp_SearchPosts_Result> Sp_SearchPosts(string term, Nullable<int> hospitalId)
         {
-            var term1 = term != null ? new System.Data.Entity.Core.Objects.ObjectParameter("term", term) : new System.Data.Entity.Core.Objects.ObjectParameter("term", typeof(string));
-            var hospitalId1 = hospitalId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("hospitalId", hospitalId) : new System.Data.Entity.Core.Objects.ObjectParameter("hospitalId", typeof(int));
+            var termParameter = term != null ? new System.Data.Entity.Core.Objects.ObjectParameter("term", term) : new System.Data.Entity.Core.Objects.ObjectParameter("term", typeof(string));
+            var hospitalIdParameter = hospitalId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("hospitalId", hospitalId) : new System.Data.Entity.Core.Objects.ObjectParameter("hospitalId", typeof(int));
 
-            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<Sp_SearchPosts_Result>("Sp_SearchPosts", term1, hospitalId1);
+            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<Sp_SearchPosts_Result>("Sp_SearchPosts", termParameter, hospitalIdParameter);
         }
 
         /// <summary>
@@ -178,11 +178,11 @@ namespace SellaLio.Model.Entities
         /// </summary>
         public virtual System.Data.Entity.Core.Objects.ObjectResult<Sp_SearchQuestions_Result> Sp_SearchQuestions(string term, Nullable<int> subjectId, Nullable<bool> answered)
         {
-            var term1 = term != null ? new System.Data.Entity.Core.Objects.ObjectParameter("Term", term) : new System.Data.Entity.Core.Objects.ObjectParameter("Term", typeof(string));
-            var subjectId1 = subjectId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("SubjectId", subjectId) : new System.Data.Entity.Core.Objects.ObjectParameter("SubjectId", typeof(int));
-            var answered1 = answered.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("Answered", answered) : new System.Data.Entity.Core.Objects.ObjectParameter("Answered", typeof(bool));
+            var termParameter = term != null ? new System.Data.Entity.Core.Objects.ObjectParameter("Term", term) : new System.Data.Entity.Core.Objects.ObjectParameter("Term", typeof(string));
+            var subjectIdParameter = subjectId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("SubjectId", subjectId) : new System.Data.Entity.Core.Objects.ObjectParameter("SubjectId", typeof(int));
+            var answeredParameter = answered.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("Answered", answered) : new System.Data.Entity.Core.Objects.ObjectParameter("Answered", typeof(bool));
 
-            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<Sp_SearchQuestions_Result>("Sp_SearchQuestions", term1, subjectId1, answered1);
+            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<Sp_SearchQuestions_Result>("Sp_SearchQuestions", termParameter, subjectIdParameter, answeredParameter);
         }
 
         /// <summary>
@@ -192,16 +192,16 @@ namespace SellaLio.Model.Entities
         /// </summary>
         public virtual System.Data.Entity.Core.Objects.ObjectResult<Sp_SearchUsers_Result> Sp_SearchUsers(string term, string nationalCode, string phone, Nullable<int> cityId, Nullable<int> roleId, Nullable<int> clinicId, Nullable<int> pageSize, Nullable<int> pageNum)
         {
-            var term1 = term != null ? new System.Data.Entity.Core.Objects.ObjectParameter("Term", term) : new System.Data.Entity.Core.Objects.ObjectParameter("Term", typeof(string));
-            var nationalCode1 = nationalCode != null ? new System.Data.Entity.Core.Objects.ObjectParameter("NationalCode", nationalCode) : new System.Data.Entity.Core.Objects.ObjectParameter("NationalCode", typeof(string));
-            var phone1 = phone != null ? new System.Data.Entity.Core.Objects.ObjectParameter("Phone", phone) : new System.Data.Entity.Core.Objects.ObjectParameter("Phone", typeof(string));
-            var cityId1 = cityId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("CityId", cityId) : new System.Data.Entity.Core.Objects.ObjectParameter("CityId", typeof(int));
-            var roleId1 = roleId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("RoleId", roleId) : new System.Data.Entity.Core.Objects.ObjectParameter("RoleId", typeof(int));
-            var clinicId1 = clinicId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ClinicId", clinicId) : new System.Data.Entity.Core.Objects.ObjectParameter("ClinicId", typeof(int));
-            var pageSize1 = pageSize.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("PageSize", pageSize) : new System.Data.Entity.Core.Objects.ObjectParameter("PageSize", typeof(int));
-            var pageNum1 = pageNum.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("PageNum", pageNum) : new System.Data.Entity.Core.Objects.ObjectParameter("PageNum", typeof(int));
+            var termParameter = term != null ? new System.Data.Entity.Core.Objects.ObjectParameter("Term", term) : new System.Data.Entity.Core.Objects.ObjectParameter("Term", typeof(string));
+            var nationalCodeParameter = nationalCode != null ? new System.Data.Entity.Core.Objects.ObjectParameter("NationalCode", nationalCode) : new System.Data.Entity.Core.Objects.ObjectParameter("NationalCode", typeof(string));
+            var phoneParameter = phone != null ? new System.Data.Entity.Core.Objects.ObjectParameter("Phone", phone) : new System.Data.Entity.Core.Objects.ObjectParameter("Phone", typeof(string));
+            var cityIdParameter = cityId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("CityId", cityId) : new System.Data.Entity.Core.Objects.ObjectParameter("CityId", typeof(int));
+            var roleIdParameter = roleId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("RoleId", roleId) : new System.Data.Entity.Core.Objects.ObjectParameter("RoleId", typeof(int));
+            var clinicIdParameter = clinicId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ClinicId", clinicId) : new System.Data.Entity.Core.Objects.ObjectParameter("ClinicId", typeof(int));
+            var pageSizeParameter = pageSize.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("PageSize", pageSize) : new System.Data.Entity.Core.Objects.ObjectParameter("PageSize", typeof(int));
+            var pageNumParameter = pageNum.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("PageNum", pageNum) : new System.Data.Entity.Core.Objects.ObjectParameter("PageNum", typeof(int));
 
-            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<Sp_SearchUsers_Result>("Sp_SearchUsers", term1, nationalCode1, phone1, cityId1, roleId1, clinicId1, pageSize1, pageNum1);
+            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<Sp_SearchUsers_Result>("Sp_SearchUsers", termParameter, nationalCodeParameter, phoneParameter, cityIdParameter, roleIdParameter, clinicIdParameter, pageSizeParameter, pageNumParameter);
         }
 
         /// <summary>
@@ -210,11 +210,11 @@ namespace SellaLio.Model.Entities
         /// </summary>
         public virtual System.Data.Entity.Core.Objects.ObjectResult<SP_Sepas_Get_Doctor_Nobat_Dates_Result> SP_Sepas_Get_Doctor_Nobat_Dates(string sH_Nezam, string from_Date, string to_Date)
         {
-            var sH_Nezam1 = sH_Nezam != null ? new System.Data.Entity.Core.Objects.ObjectParameter("SH_Nezam", sH_Nezam) : new System.Data.Entity.Core.Objects.ObjectParameter("SH_Nezam", typeof(string));
-            var from_Date1 = from_Date != null ? new System.Data.Entity.Core.Objects.ObjectParameter("From_Date", from_Date) : new System.Data.Entity.Core.Objects.ObjectParameter("From_Date", typeof(string));
-            var to_Date1 = to_Date != null ? new System.Data.Entity.Core.Objects.ObjectParameter("To_Date", to_Date) : new System.Data.Entity.Core.Objects.ObjectParameter("To_Date", typeof(string));
+            var sH_NezamParameter = sH_Nezam != null ? new System.Data.Entity.Core.Objects.ObjectParameter("SH_Nezam", sH_Nezam) : new System.Data.Entity.Core.Objects.ObjectParameter("SH_Nezam", typeof(string));
+            var from_DateParameter = from_Date != null ? new System.Data.Entity.Core.Objects.ObjectParameter("From_Date", from_Date) : new System.Data.Entity.Core.Objects.ObjectParameter("From_Date", typeof(string));
+            var to_DateParameter = to_Date != null ? new System.Data.Entity.Core.Objects.ObjectParameter("To_Date", to_Date) : new System.Data.Entity.Core.Objects.ObjectParameter("To_Date", typeof(string));
 
-            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<SP_Sepas_Get_Doctor_Nobat_Dates_Result>("SP_Sepas_Get_Doctor_Nobat_Dates", sH_Nezam1, from_Date1, to_Date1);
+            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<SP_Sepas_Get_Doctor_Nobat_Dates_Result>("SP_Sepas_Get_Doctor_Nobat_Dates", sH_NezamParameter, from_DateParameter, to_DateParameter);
         }
 
         /// <summary>
@@ -222,9 +222,9 @@ namespace SellaLio.Model.Entities
         /// </summary>
         public virtual System.Data.Entity.Core.Objects.ObjectResult<SP_Sepas_Get_HIS_Table_Codes_Result> SP_Sepas_Get_HIS_Table_Codes(Nullable<int> iD)
         {
-            var iD1 = iD.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ID", iD) : new System.Data.Entity.Core.Objects.ObjectParameter("ID", typeof(int));
+            var iDParameter = iD.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ID", iD) : new System.Data.Entity.Core.Objects.ObjectParameter("ID", typeof(int));
 
-            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<SP_Sepas_Get_HIS_Table_Codes_Result>("SP_Sepas_Get_HIS_Table_Codes", iD1);
+            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<SP_Sepas_Get_HIS_Table_Codes_Result>("SP_Sepas_Get_HIS_Table_Codes", iDParameter);
         }
 
         /// <summary>
@@ -241,9 +241,9 @@ namespace SellaLio.Model.Entities
         /// </summary>
         public virtual System.Data.Entity.Core.Objects.ObjectResult<Sp_Sepas_Reserve_GetClinicDoctors_Result> Sp_Sepas_Reserve_GetClinicDoctors(Nullable<int> clinicId)
         {
-            var clinicId1 = clinicId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ClinicId", clinicId) : new System.Data.Entity.Core.Objects.ObjectParameter("ClinicId", typeof(int));
+            var clinicIdParameter = clinicId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("ClinicId", clinicId) : new System.Data.Entity.Core.Objects.ObjectParameter("ClinicId", typeof(int));
 
-            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<Sp_Sepas_Reserve_GetClinicDoctors_Result>("Sp_Sepas_Reserve_GetClinicDoctors", clinicId1);
+            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction<Sp_Sepas_Reserve_GetClinicDoctors_Result>("Sp_Sepas_Reserve_GetClinicDoctors", clinicIdParameter);
         }
 
         /// <summary>
@@ -255,10 +255,10 @@ namespace SellaLio.Model.Entities
         {
             // These parameter names are lower camel case to match this function import's declared
             // names.
-            var commentId1 = commentId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("commentId", commentId) : new System.Data.Entity.Core.Objects.ObjectParameter("commentId", typeof(int));
-            var confirmed1 = confirmed.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("confirmed", confirmed) : new System.Data.Entity.Core.Objects.ObjectParameter("confirmed", typeof(bool));
+            var commentIdParameter = commentId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("commentId", commentId) : new System.Data.Entity.Core.Objects.ObjectParameter("commentId", typeof(int));
+            var confirmedParameter = confirmed.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("confirmed", confirmed) : new System.Data.Entity.Core.Objects.ObjectParameter("confirmed", typeof(bool));
 
-            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction("Sp_SetCommentConfirm", commentId1, confirmed1, output);
+            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction("Sp_SetCommentConfirm", commentIdParameter, confirmedParameter, output);
         }
 
         /// <summary>
@@ -268,11 +268,11 @@ namespace SellaLio.Model.Entities
         /// </summary>
         public virtual int Sp_SetMessageReadById(Nullable<int> messageId, string readDate, string userName, System.Data.Entity.Core.Objects.ObjectParameter output)
         {
-            var messageId1 = messageId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("messageId", messageId) : new System.Data.Entity.Core.Objects.ObjectParameter("messageId", typeof(int));
-            var readDate1 = readDate != null ? new System.Data.Entity.Core.Objects.ObjectParameter("readDate", readDate) : new System.Data.Entity.Core.Objects.ObjectParameter("readDate", typeof(string));
-            var userName1 = userName != null ? new System.Data.Entity.Core.Objects.ObjectParameter("userName", userName) : new System.Data.Entity.Core.Objects.ObjectParameter("userName", typeof(string));
+            var messageIdParameter = messageId.HasValue ? new System.Data.Entity.Core.Objects.ObjectParameter("messageId", messageId) : new System.Data.Entity.Core.Objects.ObjectParameter("messageId", typeof(int));
+            var readDateParameter = readDate != null ? new System.Data.Entity.Core.Objects.ObjectParameter("readDate", readDate) : new System.Data.Entity.Core.Objects.ObjectParameter("readDate", typeof(string));
+            var userNameParameter = userName != null ? new System.Data.Entity.Core.Objects.ObjectParameter("userName", userName) : new System.Data.Entity.Core.Objects.ObjectParameter("userName", typeof(string));
 
-            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction("Sp_SetMessageReadById", messageId1, readDate1, userName1, output);
+            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction("Sp_SetMessageReadById", messageIdParameter, readDateParameter, userNameParameter, output);
         }
 
         /// <summary>
@@ -281,10 +281,10 @@ namespace SellaLio.Model.Entities
         /// </summary>
         public virtual int Sp_SetPrivateMessageRead(string readDate, string userName, System.Data.Entity.Core.Objects.ObjectParameter output)
         {
-            var readDate1 = readDate != null ? new System.Data.Entity.Core.Objects.ObjectParameter("readDate", readDate) : new System.Data.Entity.Core.Objects.ObjectParameter("readDate", typeof(string));
-            var userName1 = userName != null ? new System.Data.Entity.Core.Objects.ObjectParameter("userName", userName) : new System.Data.Entity.Core.Objects.ObjectParameter("userName", typeof(string));
+            var readDateParameter = readDate != null ? new System.Data.Entity.Core.Objects.ObjectParameter("readDate", readDate) : new System.Data.Entity.Core.Objects.ObjectParameter("readDate", typeof(string));
+            var userNameParameter = userName != null ? new System.Data.Entity.Core.Objects.ObjectParameter("userName", userName) : new System.Data.Entity.Core.Objects.ObjectParameter("userName", typeof(string));
 
-            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction("Sp_SetPrivateMessageRead", readDate1, userName1, output);
+            return ((IObjectContextAdapter)this).ObjectContext.ExecuteFunction("Sp_SetPrivateMessageRead", readDateParameter, userNameParameter, output);
         }
     }
 }
