@@ -115,7 +115,7 @@ namespace SellaLio.Model.Helpers
 
                 // PersianCalendar.GetMonth returns 1 to 12, so the default branch is reached only
                 // for values outside that range.
-                switch (Convert.ToInt32(p.GetMonth(datetime)))
+                switch (p.GetMonth(datetime))
                 {
                     case 1:
 
@@ -297,7 +297,7 @@ namespace SellaLio.Model.Helpers
 
                 string year = p.GetYear(datetime).ToString();
 
-                string month = Convert.ToInt32(p.GetMonth(datetime)).ToString();
+                string month = p.GetMonth(datetime).ToString();
 
                 string day = p.GetDayOfMonth(datetime).ToString();
 
