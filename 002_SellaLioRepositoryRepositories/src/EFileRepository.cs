@@ -23,20 +23,19 @@ namespace SellaLio.Repository.Repositories
         {
             try
             {
-                tblHISUser tblHISUser = db.tblHISUsers.Find(hospitalUserId);
-                if (tblHISUser == null)
+                tblHISUser hospitalUser = db.tblHISUsers.Find(hospitalUserId);
+                if (hospitalUser == null)
                 {
                     // HospitalUser Not Found
                     return 1;
                 }
                 else
                 {
-                    string password = EncryptionHelper.EncodePassword(tblHISUser.Password, key);
-                    tblHISUser.Password = password;
+                    hospitalUser.Password = EncryptionHelper.EncodePassword(hospitalUser.Password, key);
 
                     // Marks the whole entity modified, so SaveChanges writes every column of the
                     // row.
-                    db.Entry(tblHISUser).State = EntityState.Modified;
+                    db.Entry(hospitalUser).State = EntityState.Modified;
                     db.SaveChanges();
                     return 7;
                 }
