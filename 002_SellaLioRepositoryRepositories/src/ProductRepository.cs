@@ -21,14 +21,12 @@ namespace SellaLio.Repository.Repositories
             {
                 // ToList runs the query inside the try, so database errors are caught here rather
                 // than by the caller.
-                List<Product> list = db.tblDrugs.Select(x => new Product
+                return db.tblDrugs.Select(x => new Product
                 {
                     Id = x.Id,
                     Name = x.Name,
                     Price = x.Code
                 }).ToList();
-
-                return list;
             }
             catch (Exception ex)
             {
@@ -45,13 +43,12 @@ namespace SellaLio.Repository.Repositories
             try
             {
                 var item = db.tblDrugs.Find(id);
-                Product product = new Product
+                return new Product
                 {
                     Id = item.Id,
                     Name = item.Name,
                     Price = item.Code
                 };
-                return product;
             }
             catch (Exception ex)
             {
