@@ -377,12 +377,12 @@ namespace SellaLio.WCF.Services
         {
             try
             {
-                var encuser = EncryptionHelper.EncodePassword(user.Password, key);
+                var encodedPassword = EncryptionHelper.EncodePassword(user.Password, key);
                 var hisuser = db.tblHISUsers.FirstOrDefault(x => x.Username.ToLower() == user.Username.ToLower());
                 if (hisuser != null)
                 {
                     logRepository.AddLog("Login", "User Found: " + user.Username, user.TerminalId);
-                    if (hisuser.tblHospital.TerminalId == user.TerminalId && hisuser.Password == encuser)
+                    if (hisuser.tblHospital.TerminalId == user.TerminalId && hisuser.Password == encodedPassword)
                     {
                         return true;
                     }
@@ -469,10 +469,10 @@ namespace SellaLio.WCF.Services
                             result.CaseId = subject.Id;
 
                             //*****SessionId*****
-                            Guid gId = Guid.NewGuid();
+                            Guid sessionId = Guid.NewGuid();
                             Health.tblEfileSession session = new Health.tblEfileSession
                             {
-                                Id = gId.ToString(),
+                                Id = sessionId.ToString(),
                                 IntroducedHospId = (model as Models.EFileSubejct).IntroducedHospId,
                                 NationalCode = (model as EFileSubejct).Patient.NationalCode,
                                 HospitalId = hospital.hospitalId,
@@ -483,7 +483,7 @@ namespace SellaLio.WCF.Services
                             db.tblEfileSessions.Add(session);
                             await db.SaveChangesAsync();
                             //*****SessionId*****
-                            result = InitilizeUserResult(result, typeId, hospital.hospitalName, gId.ToString());
+                            result = InitilizeUserResult(result, typeId, hospital.hospitalName, sessionId.ToString());
 
                             
                         }
@@ -849,7 +849,7 @@ namespace SellaLio.WCF.Services
         {
             try
             {
-                Health.tblEfilePatientDischarge admission = new Health.tblEfilePatientDischarge()
+                Health.tblEfilePatientDischarge discharge = new Health.tblEfilePatientDischarge()
                 {
                     EFileSubjectId = subject.Id,
                     CreateDate = model.DischargeDate.Year.ToString() + "/" +
@@ -859,7 +859,7 @@ namespace SellaLio.WCF.Services
                                     model.DischargeTime.Minute.ToString() + "/" +
                                     model.DischargeTime.Second.ToString(),
                 };
-                db.tblEfilePatientDischarges.Add(admission);
+                db.tblEfilePatientDischarges.Add(discharge);
                 await db.SaveChangesAsync();
                 return new Message
                 {
@@ -1064,8 +1064,8 @@ namespace SellaLio.WCF.Services
                         examOrImaging = "تصویربرداری";
                     }
                     string patientName = model.Patient.FirstName + " " + model.Patient.LastName;
-                    string sample = "{0} \n{1} عزیز، خوش آمدید! \nمشاهده نتایج {2}: \n{3} \n";
-                    var smsText = String.Format(sample, hospName, patientName, examOrImaging, link);
+                    string smsTemplate = "{0} \n{1} عزیز، خوش آمدید! \nمشاهده نتایج {2}: \n{3} \n";
+                    var smsText = String.Format(smsTemplate, hospName, patientName, examOrImaging, link);
 
                     await Task.Delay(1000);
                     string res = SMSHelpers.SendSms(model.Patient.MobileNumber, smsText) ?? "";
@@ -1159,8 +1159,8 @@ namespace SellaLio.WCF.Services
                 {
                     if (model.VisitInfo.AdmissionDate != null)
                     {
-                        string AdmissonDate = $"{model.VisitInfo.AdmissionDate.Year}/{model.VisitInfo.AdmissionDate.Month}/{model.VisitInfo.AdmissionDate.Day}";
-                        model.VisitInfo.AdmissionDateEn = AdmissonDate.ShamsiToMiladi();
+                        string admissionDate = $"{model.VisitInfo.AdmissionDate.Year}/{model.VisitInfo.AdmissionDate.Month}/{model.VisitInfo.AdmissionDate.Day}";
+                        model.VisitInfo.AdmissionDateEn = admissionDate.ShamsiToMiladi();
                     }
                     else
                     {
@@ -1274,8 +1274,8 @@ namespace SellaLio.WCF.Services
                     db.SaveChanges();
                     dboContextTransaction.Commit();
                 }
-                var InsureId = db.Sepas_HIS_Code.Where(x => x.CoddingSystem == 6 && x.SepasCode == model.Insurance.InsuranceCode).FirstOrDefault();
-                if (InsureId == null || InsureId.HISCode == null || InsureId.HISCode == "")
+                var insuranceMapping = db.Sepas_HIS_Code.Where(x => x.CoddingSystem == 6 && x.SepasCode == model.Insurance.InsuranceCode).FirstOrDefault();
+                if (insuranceMapping == null || insuranceMapping.HISCode == null || insuranceMapping.HISCode == "")
                 {
                     var error = "خطا در مپ کد بیمه_" + model.Insurance.InsuranceCode;
                     logRepository.AddError("CreateAddmissionForVisit", error, model.user.TerminalId);
@@ -1289,24 +1289,24 @@ namespace SellaLio.WCF.Services
 
                 Health.resShift shift = await db.resShifts.FirstOrDefaultAsync(x => x.ClinicId == clinic.Id && x.IsActive);
 
-                var serviceId = db.Sepas_HIS_Code.Where(x => x.CoddingSystem == 311 && x.SepasCode == model.Service.ServiceCode).FirstOrDefault();
+                var serviceMapping = db.Sepas_HIS_Code.Where(x => x.CoddingSystem == 311 && x.SepasCode == model.Service.ServiceCode).FirstOrDefault();
                 var serviceTypeid = "1";
-                if (serviceId == null || serviceId.HISCode == null || serviceId.HISCode == "")
+                if (serviceMapping == null || serviceMapping.HISCode == null || serviceMapping.HISCode == "")
                 {
                     var error = "خطا در مپ کد خدمت_" + model.Service.ServiceCode;
                     logRepository.AddError("CreateAddmissionForVisit", error, model.user.TerminalId);
                 }
                 else
                 {
-                    serviceTypeid = serviceId.HISCode;
+                    serviceTypeid = serviceMapping.HISCode;
                 }
                 int ticketNumber = 0;
                 long? appointmentId = null;
-                var result2 = await GetDoctorNearestScheduleByAppointments(clinic.Id, doctor.DoctorId, int.Parse(serviceTypeid));
-                if (result2 != null && result2.Any())
+                var nearestSchedules = await GetDoctorNearestScheduleByAppointments(clinic.Id, doctor.DoctorId, int.Parse(serviceTypeid));
+                if (nearestSchedules != null && nearestSchedules.Any())
                 {
-                    ticketNumber = result2.First().AppointmentNumber;
-                    appointmentId = result2.First().id;
+                    ticketNumber = nearestSchedules.First().AppointmentNumber;
+                    appointmentId = nearestSchedules.First().id;
 
                 };
 
@@ -1318,7 +1318,7 @@ namespace SellaLio.WCF.Services
                     LastName = model.PersonInfo.LastName,
                     BirthDate = BirthDate,
                     TellNumber = model.PersonInfo.MobileNumber,
-                    InsuranceId = int.Parse(InsureId.HISCode),
+                    InsuranceId = int.Parse(insuranceMapping.HISCode),
                     InsuranceNumber = model.Insurance.InsuranceNumber,
                     Cost = long.Parse(model.VisitInfo.cost),
                     UserId = user.userId,
@@ -1342,7 +1342,7 @@ namespace SellaLio.WCF.Services
                 }
                 reservtransaction = db.resReserveInfoTransactions.Add(reservtransaction);
 
-                var tblsalesitem = new Health.tblTransaction
+                var salesTransaction = new Health.tblTransaction
                 {
                     resReserveInfoTransaction = reservtransaction,
                     UserId = user.userId,
@@ -1353,11 +1353,11 @@ namespace SellaLio.WCF.Services
                     ServiceTypeId = 2,
                 };
 
-                tblsalesitem = db.tblTransactions.Add(tblsalesitem);
+                salesTransaction = db.tblTransactions.Add(salesTransaction);
 
                 var payment = new Health.tblPayment
                 {
-                    tblTransaction = tblsalesitem,
+                    tblTransaction = salesTransaction,
                     Amount = long.Parse(model.VisitInfo.cost),
                     IsPaid = true,
                     PaymentDate = DateTime.Now,
@@ -1581,7 +1581,7 @@ namespace SellaLio.WCF.Services
             {
                 foreach (Models.DataContractModels.Diagnosis item in model.Diagnosis)
                 {
-                    Health.tblEfileDiagnosi efiledoagnosis = new Health.tblEfileDiagnosi
+                    Health.tblEfileDiagnosi efileDiagnosis = new Health.tblEfileDiagnosi
                     {
                         EfileSubjectId = subject.Id,
                         ICDCode = item.ICDCode,
@@ -1589,7 +1589,7 @@ namespace SellaLio.WCF.Services
                         ICDType = item.ICDType,
                         Severity = item.Severity
                     };
-                    db.tblEfileDiagnosis.Add(efiledoagnosis);
+                    db.tblEfileDiagnosis.Add(efileDiagnosis);
                 }
                 await db.SaveChangesAsync();
                 return new Message
@@ -1648,7 +1648,7 @@ namespace SellaLio.WCF.Services
                     {
                         return new ApiResult<List<ResponsePostDiagnosisPatientViewModel>>()
                         {
-                            data =await CreateDignosisAsync(PostDiagnosisSepas,NationalCode),
+                            data =await CreatePostDiagnosisPatientsAsync(PostDiagnosisSepas,NationalCode),
                             message = "عملیات با موفقیت انجام شد",
                             status = true
                         };
@@ -1676,9 +1676,9 @@ namespace SellaLio.WCF.Services
         }
 
 
-        private async Task<List<ResponsePostDiagnosisPatientViewModel>> CreateDignosisAsync(List<Health.tblPostDiagnosisSepa> PostDiagnosisSepas, string NationalCode)
+        private async Task<List<ResponsePostDiagnosisPatientViewModel>> CreatePostDiagnosisPatientsAsync(List<Health.tblPostDiagnosisSepa> PostDiagnosisSepas, string NationalCode)
         {
-            List<ResponsePostDiagnosisPatientViewModel> liPDp = new List<ResponsePostDiagnosisPatientViewModel>();
+            List<ResponsePostDiagnosisPatientViewModel> patientLinks = new List<ResponsePostDiagnosisPatientViewModel>();
             foreach (var item in PostDiagnosisSepas)
             {
                 string token = "";
@@ -1689,13 +1689,13 @@ namespace SellaLio.WCF.Services
                     IsExistToken = db.tblPostDiagnosisPatients.Any(x => x.Token == token);
                     if (!IsExistToken)
                     {
-                        IsExistToken = liPDp.Any(x => x.Token == token);
+                        IsExistToken = patientLinks.Any(x => x.Token == token);
                     }
                 }
                 while (IsExistToken);
                 
-                var p=await db.tblPostDiagnosisPatients.FirstOrDefaultAsync(x => x.NationalCode == NationalCode && item.DiagnosisId == x.PostDiagnosisId);
-                if (p == null)
+                var patientPost=await db.tblPostDiagnosisPatients.FirstOrDefaultAsync(x => x.NationalCode == NationalCode && item.DiagnosisId == x.PostDiagnosisId);
+                if (patientPost == null)
                 {
                     db.tblPostDiagnosisPatients.Add(new Health.tblPostDiagnosisPatient()
                     {
@@ -1707,16 +1707,16 @@ namespace SellaLio.WCF.Services
                 }
                 else
                 {
-                    token = p.Token;
+                    token = patientPost.Token;
                 }
-                liPDp.Add(new ResponsePostDiagnosisPatientViewModel()
+                patientLinks.Add(new ResponsePostDiagnosisPatientViewModel()
                 {
                     Token = token,
                     Url = "http://posts.example/Posts/Diagnosis/" + token
                 });
             }
             await db.SaveChangesAsync();
-            return liPDp;
+            return patientLinks;
         }
 
         private static int NextSecureToken()
