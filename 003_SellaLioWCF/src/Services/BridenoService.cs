@@ -315,8 +315,7 @@ namespace SellaLio.WCF.Services
                         }
                         else
                         {
-                            var newpass = EncryptionHelper.EncodePassword(userRow.Password, key);
-                            userRow.Password = newpass;
+                            userRow.Password = EncryptionHelper.EncodePassword(userRow.Password, key);
                             db.Entry(userRow).State = EntityState.Modified;
                             await db.SaveChangesAsync();
                             result = new Message
@@ -1152,7 +1151,6 @@ namespace SellaLio.WCF.Services
         }
         public async Task<Message> CreateAddmissionForVisit(AdmisionModel model)
         {
-            var result = new Message();
             try
             {
                 if (model.VisitInfo.AdmissionDateEn == null)
@@ -1237,8 +1235,7 @@ namespace SellaLio.WCF.Services
                 {
                     if (user == null)
                     {
-                        string hashedPass = "";
-                        hashedPass = PasswordHelper.HashPassword(RandomHelper.RandomNumber(100000000, int.MaxValue).ToString());
+                        string hashedPass = PasswordHelper.HashPassword(RandomHelper.RandomNumber(100000000, int.MaxValue).ToString());
                         user = new Health.tblUser()
                         {
                             userName = model.PersonInfo.NationalCode,
@@ -1405,20 +1402,19 @@ namespace SellaLio.WCF.Services
                     var resDoctorAppointment = await db.resDoctorAppointments.FindAsync(appointmentId);
                     if (resDoctorAppointment != null)
                     {
-                        resDoctorAppointment.StatusId = 2;
+                        resDoctorAppointment.StatusId = (int)Appointment.Status.Reserved;
                         db.Entry(resDoctorAppointment).State = EntityState.Modified;
                     }
                     db.SaveChanges();
                     logRepository.AddLog("CreateAddmissionForVisit", $"Saved! emr admisionId: {admsn.Id}", model.user.TerminalId);
                 }
                 #endregion
-                result = new Message()
+                return new Message()
                 {
                     Id = 1,
                     CaseId = 1,
                     Text = ""
                 };
-                return result;
             }
             catch (Exception ex)
             {
