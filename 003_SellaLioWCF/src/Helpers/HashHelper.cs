@@ -11,9 +11,8 @@ namespace SellaLio.WCF.Helpers
         {
             SHA1 sha1 = SHA1.Create();
             UTF8Encoding encoding = new UTF8Encoding();
-            byte[] stream = null;
-            stream = sha1.ComputeHash(encoding.GetBytes(pass == null ? " " : pass));
-            return BitConverter.ToString(stream).ToLower().Replace("-", "");
+            byte[] hash = sha1.ComputeHash(encoding.GetBytes(pass == null ? " " : pass));
+            return BitConverter.ToString(hash).ToLower().Replace("-", "");
         }
     }
 }

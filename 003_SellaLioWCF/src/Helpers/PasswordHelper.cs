@@ -10,9 +10,8 @@ namespace SellaLio.WCF.Helpers
         {
             SHA1 sha1 = SHA1.Create();
             var data = new UTF8Encoding().GetBytes(pass==null?" ":pass);
-            var encryptedData = sha1.ComputeHash(data);
-            string md = BitConverter.ToString(encryptedData).ToLower().Replace("-", "");
-            return md;
+            var hash = sha1.ComputeHash(data);
+            return BitConverter.ToString(hash).ToLower().Replace("-", "");
         }
     }
 }
