@@ -39,17 +39,17 @@ namespace BRIREVIA.UI.ControlLibrary
 
         private string ExpressionParse(string expression, DataRow row)
         {
-            string _res = expression;
+            string result = expression;
             // Longer column names go first, so @ID does not replace the start of @IDName.
             foreach (DataColumn col in row.Table.Columns.Cast<DataColumn>().OrderByDescending(c => c.ColumnName.Length))
                 if (expression.Contains("@" + col.ColumnName))
-                    _res = _res.Replace("@" + col.ColumnName, row[col].ToString());
-            return _res;
+                    result = result.Replace("@" + col.ColumnName, row[col].ToString());
+            return result;
         }
 
         private void LoadTreeRoot()
         {
-            TreeNode _tn = null;
+            TreeNode node = null;
             Cursor.Current = Cursors.WaitCursor;
             tree.Nodes.Clear();
             if (_usegeneralparent)
@@ -67,13 +67,13 @@ namespace BRIREVIA.UI.ControlLibrary
                     if (row[_parentnodename] == DBNull.Value)
                     {
                         if (_usegeneralparent)
-                            _tn = tree.Nodes[0].Nodes.Add(row[_nodename].ToString(), ExpressionParse(_nodetextexpression, row));
+                            node = tree.Nodes[0].Nodes.Add(row[_nodename].ToString(), ExpressionParse(_nodetextexpression, row));
                         else
-                            _tn = tree.Nodes.Add(row[_nodename].ToString(), ExpressionParse(_nodetextexpression, row));
+                            node = tree.Nodes.Add(row[_nodename].ToString(), ExpressionParse(_nodetextexpression, row));
                         // A node is coloured only when the expanded condition text equals
                         // FormatCompareValue exactly; FormatCompareOperator is not consulted here.
                         if (ExpressionParse(_formatcondition, row) == _formatcomparevalue)
-                            _tn.ForeColor = _formatednodeforecolor;
+                            node.ForeColor = _formatednodeforecolor;
                     }
                 }
             // Selecting the first node raises AfterSelect, which in lazy mode loads that node's
@@ -89,7 +89,7 @@ namespace BRIREVIA.UI.ControlLibrary
 
         private void LoadTreeNodes(TreeNode parent)
         {
-            TreeNode _tn = null;
+            TreeNode node = null;
 
             Cursor.Current = Cursors.WaitCursor;
             // Clearing first stops a reselected node from getting duplicate children.
@@ -103,10 +103,10 @@ namespace BRIREVIA.UI.ControlLibrary
                 for (int i = 0; i < rows.Length; i++)
                 {
                     DataRow row = rows[i];
-                    _tn = parent.Nodes.Add(row[_nodename].ToString(), ExpressionParse(_nodetextexpression, row));
+                    node = parent.Nodes.Add(row[_nodename].ToString(), ExpressionParse(_nodetextexpression, row));
                     // Same exact-text colour test as for root nodes.
                     if (ExpressionParse(_formatcondition, row) == _formatcomparevalue)
-                        _tn.ForeColor = _formatednodeforecolor;
+                        node.ForeColor = _formatednodeforecolor;
                 }
 
             }
@@ -558,7 +558,7 @@ namespace BRIREVIA.UI.ControlLibrary
         /// </summary>
         private void LoadAllNodes()
         {
-            TreeNode _tn = null;
+            TreeNode node = null;
             Cursor.Current = Cursors.WaitCursor;
             tree.Nodes.Clear();
             if (_usegeneralparent)
@@ -568,42 +568,42 @@ namespace BRIREVIA.UI.ControlLibrary
             }
             if (_datasource != null)
             {
-                TreeNode _parent = null;
+                TreeNode candidate = null;
                 foreach (DataRow row in _datasource.Rows)
                 {
                     if (row[_parentnodename] == DBNull.Value)
                     {
                         if (_usegeneralparent)
-                            _tn = tree.Nodes[0].Nodes.Add(row[_nodename].ToString(), ExpressionParse(_nodetextexpression, row));
+                            node = tree.Nodes[0].Nodes.Add(row[_nodename].ToString(), ExpressionParse(_nodetextexpression, row));
                         else
-                            _tn = tree.Nodes.Add(row[_nodename].ToString(), ExpressionParse(_nodetextexpression, row));
+                            node = tree.Nodes.Add(row[_nodename].ToString(), ExpressionParse(_nodetextexpression, row));
                     }
                     else
                     {
                         // Depth-first search from the top-level nodes for the node whose Name
                         // equals this row's parent key. The parent's row must come before its
-                        // child's row in the table; otherwise no node is found, _tn stays null
+                        // child's row in the table; otherwise no node is found, node stays null
                         // and the row is left out.
-                        _tn = null;
-                        Stack<TreeNode> _nodes = new Stack<TreeNode>();
+                        node = null;
+                        Stack<TreeNode> pending = new Stack<TreeNode>();
                         foreach (TreeNode n in tree.Nodes)
-                            _nodes.Push(n);
-                        while (_nodes.Count > 0)
+                            pending.Push(n);
+                        while (pending.Count > 0)
                         {
-                            _parent = _nodes.Pop();
-                            if (_parent.Name == row[_parentnodename].ToString())
+                            candidate = pending.Pop();
+                            if (candidate.Name == row[_parentnodename].ToString())
                             {
-                                _tn = _parent.Nodes.Add(row[_nodename].ToString(), ExpressionParse(_nodetextexpression, row));
+                                node = candidate.Nodes.Add(row[_nodename].ToString(), ExpressionParse(_nodetextexpression, row));
                                 break;
                             }
-                            if (_parent.Nodes.Count > 0)
-                                foreach (TreeNode n in _parent.Nodes)
-                                    _nodes.Push(n);
+                            if (candidate.Nodes.Count > 0)
+                                foreach (TreeNode n in candidate.Nodes)
+                                    pending.Push(n);
                         }
                     }
                     // The colour test runs for every row whose node was added.
-                    if (_tn != null && ExpressionParse(_formatcondition, row) == _formatcomparevalue)
-                        _tn.ForeColor = _formatednodeforecolor;
+                    if (node != null && ExpressionParse(_formatcondition, row) == _formatcomparevalue)
+                        node.ForeColor = _formatednodeforecolor;
                 }
             }
             // Unlike LoadTreeRoot, the shared root is not expanded here.
@@ -621,13 +621,13 @@ namespace BRIREVIA.UI.ControlLibrary
         /// </summary>
         private void timer1_Tick(object sender, EventArgs e)
         {
-            Point p = Cursor.Position;
-            Point po = this.PointToScreen(new Point(0, 0));
+            Point cursor = Cursor.Position;
+            Point origin = this.PointToScreen(new Point(0, 0));
             // The hot strip is only the top 5 pixels of the control; once shown, the toolbar stays
             // until the cursor leaves the full panel height, so moving down onto the buttons does
             // not hide it. Both tests include the right edge, so a cursor exactly at Width still
             // counts as inside.
-            if ((p.X >= po.X && p.X <= po.X + Width) && (p.Y >= po.Y && p.Y <= po.Y + 5))
+            if ((cursor.X >= origin.X && cursor.X <= origin.X + Width) && (cursor.Y >= origin.Y && cursor.Y <= origin.Y + 5))
             {
                 if (!toolbarShow)
                 {
@@ -638,7 +638,7 @@ namespace BRIREVIA.UI.ControlLibrary
             }
             else if (toolbarShow)
             {
-                if (!(p.X >= po.X && p.X <= po.X + Width && p.Y >= po.Y && p.Y <= po.Y + pnlToolbar.Height))
+                if (!(cursor.X >= origin.X && cursor.X <= origin.X + Width && cursor.Y >= origin.Y && cursor.Y <= origin.Y + pnlToolbar.Height))
                 {
                     toolbarShow = false;
                     this.pnlToolbar.Hide();
