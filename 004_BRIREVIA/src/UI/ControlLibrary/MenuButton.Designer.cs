@@ -60,7 +60,7 @@ namespace BRIREVIA.UI.ControlLibrary
             this.panel1.Name = "panel1";
             this.panel1.Size = new System.Drawing.Size(114, 159);
             this.panel1.TabIndex = 0;
-            this.panel1.Click += new System.EventHandler(this.CLICK);
+            this.panel1.Click += new System.EventHandler(this.MenuButton_Click);
             // 
             // panel2
             // 
@@ -87,7 +87,7 @@ namespace BRIREVIA.UI.ControlLibrary
             this.picImage.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage;
             this.picImage.TabIndex = 1;
             this.picImage.TabStop = false;
-            this.picImage.Click += new System.EventHandler(this.CLICK);
+            this.picImage.Click += new System.EventHandler(this.MenuButton_Click);
             // 
             // lblText
             // 
@@ -101,7 +101,7 @@ namespace BRIREVIA.UI.ControlLibrary
             this.lblText.TabIndex = 3;
             this.lblText.Text = "MenuButton";
             this.lblText.TextAlign = System.Drawing.ContentAlignment.MiddleCenter;
-            this.lblText.Click += new System.EventHandler(this.CLICK);
+            this.lblText.Click += new System.EventHandler(this.MenuButton_Click);
             // 
             // MenuButton
             // 
@@ -114,7 +114,7 @@ namespace BRIREVIA.UI.ControlLibrary
             this.Name = "MenuButton";
             this.RightToLeft = System.Windows.Forms.RightToLeft.Yes;
             this.Size = new System.Drawing.Size(116, 161);
-            this.Click += new System.EventHandler(this.CLICK);
+            this.Click += new System.EventHandler(this.MenuButton_Click);
             this.panel1.ResumeLayout(false);
             this.panel2.ResumeLayout(false);
             ((System.ComponentModel.ISupportInitialize)(this.picImage)).EndInit();

@@ -60,11 +60,11 @@ namespace BRIREVIA.UI.ControlLibrary
             }
             else
             {
-                Point p = Cursor.Position;
-                Point PController = this.PointToScreen(new Point(0, 0));
+                Point cursor = Cursor.Position;
+                Point origin = this.PointToScreen(new Point(0, 0));
                 // The left and top edges are inside; the pixel just past the right and bottom
                 // edges is outside.
-                if (p.X >= (PController.X) && p.X < (PController.X + this.Width) && p.Y >= PController.Y && p.Y < (PController.Y + this.Height))
+                if (cursor.X >= (origin.X) && cursor.X < (origin.X + this.Width) && cursor.Y >= origin.Y && cursor.Y < (origin.Y + this.Height))
                 {
                     // The colour only changes on a state flip, which avoids repainting on every
                     // tick while the cursor stays put.
@@ -93,7 +93,7 @@ namespace BRIREVIA.UI.ControlLibrary
         /// Shared click handler wired to the control, both panels, the image and the label, so a
         /// click anywhere raises one ButtonClick with this control as sender.
         /// </summary>
-        private void CLICK(object sender, EventArgs e)
+        private void MenuButton_Click(object sender, EventArgs e)
         {
             if (buttonClick != null)
                 buttonClick(this, e);
