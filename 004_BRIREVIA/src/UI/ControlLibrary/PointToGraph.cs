@@ -33,7 +33,7 @@ namespace BRIREVIA.UI.ControlLibrary
 		}
 
 		//Scale
-		private float v
+		private float ValueScale
 		{
 			get
 			{
@@ -42,7 +42,7 @@ namespace BRIREVIA.UI.ControlLibrary
 				return _rect.Height/(_valueAxisMax - _valueAxisMin);
 			}
 		}
-		private float a
+		private float ArgumentScale
 		{
 			get
 			{
@@ -51,7 +51,7 @@ namespace BRIREVIA.UI.ControlLibrary
 			}
 		}
 
-		private Point O
+		private Point Origin
 		{
 			get
 			{
@@ -69,7 +69,7 @@ namespace BRIREVIA.UI.ControlLibrary
 		{
 			// Example: with left 20, a value of 25 in 10..40 at a scale of 10 gives 20 + 15*10 =
 			// 170.
-			return O.X + (pointX - _argAxisMin)*a;
+			return Origin.X + (pointX - _argAxisMin)*ArgumentScale;
 		}
 
 		/// <summary>
@@ -81,7 +81,7 @@ namespace BRIREVIA.UI.ControlLibrary
 		{
 			// Subtracting flips the axis so larger values plot higher. Example: bottom 220, a
 			// value of 5 at a scale of 4 gives 220 - 20 = 200.
-			return O.Y - (pointY - _valueAxisMin)*v;
+			return Origin.Y - (pointY - _valueAxisMin)*ValueScale;
 		}
 	}//PointToGraph
 }//ControlLibrary
