@@ -15,20 +15,20 @@ namespace BRIREVIA.Library.SMS
         public double GetCredit()
         {
             double credit = 0;
-            SendSoapClient r = new SendSoapClient();
-            credit=r.GetCredit(_username, _password);
-            r.Close();
+            SendSoapClient client = new SendSoapClient();
+            credit=client.GetCredit(_username, _password);
+            client.Close();
             return credit;
 
         }
         public DeliveryStatus GetStatus(long recId)
         {
-            SendSoapClient r = new SendSoapClient();
-            int t=r.GetDelivery(recId);
-            r.Close();
+            SendSoapClient client = new SendSoapClient();
+            int code=client.GetDelivery(recId);
+            client.Close();
             // Known service codes map one to one; any other code, like 100, becomes the unknown
             // status.
-            switch (t)
+            switch (code)
             {
                 case 0:
                     return DeliveryStatus.ارسال_شده_به_مخابرات;

@@ -18,11 +18,11 @@ namespace BRIREVIA.Library.SMS
         /// </summary>
         public SendResult Send(string body, Recipient recipient)
         {
-            SendServiceClient r = new SendServiceClient();
+            SendServiceClient client = new SendServiceClient();
             string[] to = null;
             to=recipient.Number.Split(",".ToCharArray());
             long[] msgid=null;byte[] status=null;
-            r.SendSMS(_username, _password, _from, to,body, false, ref msgid, ref status);
+            client.SendSMS(_username, _password, _from, to,body, false, ref msgid, ref status);
             if (msgid!=null && status!=null && msgid.Length>0 && status.Length>0)
                 return new SendResult(msgid[0], status[0], recipient.Tag);
             return null;
