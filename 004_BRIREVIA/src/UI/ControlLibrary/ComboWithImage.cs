@@ -31,11 +31,11 @@ namespace BRIREVIA.UI.ControlLibrary
 
         void popup_KeyPress(object sender, KeyPressEventArgs e)
         {
-            // Enter accepts the current row as a click would; 27 is Escape, which closes without
+            // Enter accepts the current row as a click would; Escape closes without
             // changing the selection.
             if (e.KeyChar == '\r')
                 gridEX1_Click(popup.gridEX1, null);
-            else if (e.KeyChar == 27)
+            else if (e.KeyChar == (char)Keys.Escape)
                 popup.Hide();
         }
 

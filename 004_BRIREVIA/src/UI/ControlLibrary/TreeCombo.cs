@@ -106,7 +106,7 @@ namespace BRIREVIA.UI.ControlLibrary
         /// </summary>
         void Tree_KeyPress(object sender, KeyPressEventArgs e)
         {
-            if (e.KeyChar == 27)
+            if (e.KeyChar == (char)Keys.Escape)
                 popup.Hide();
             else if (e.KeyChar == '\r' &&
                 popup.Tree.SelectedNode != null &&

@@ -199,11 +199,11 @@ namespace BRIREVIA.UI.ControlLibrary.BasicControl
             {
                 // Enter moves focus to the next control in tab order instead of staying in this
                 // box.
-                case (char)13: // Enter
+                case (char)Keys.Enter:
                     SendKeys.Send("{Tab}");
                     break;
                 // Escape selects the whole text so the next keystroke replaces it.
-                case (char)27: // Esc
+                case (char)Keys.Escape:
                     this.SelectAll();
                     break;
             }

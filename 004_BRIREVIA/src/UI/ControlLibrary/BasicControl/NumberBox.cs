@@ -48,7 +48,7 @@ namespace BRIREVIA.UI.ControlLibrary.BasicControl
         {
             if (e.KeyChar >= '0' && e.KeyChar <= '9')
                 e.KeyChar = "٠١٢٣٤٥٦٧٨٩"["0123456789".IndexOf(e.KeyChar)];
-            else if (e.KeyChar != 8
+            else if (e.KeyChar != (char)Keys.Back
                 && (e.KeyChar != '.' || this.Text.Contains(".") || this.SelectionStart == 0))
             { e.Handled = true; }
         }
