@@ -62,7 +62,7 @@ namespace BRIREVIA.Library.Error
 
                     using (SmtpClient client = new SmtpClient())
                     {
-                        client.Credentials = (ICredentialsByHost)new NetworkCredential(from, password);
+                        client.Credentials = new NetworkCredential(from, password);
                         client.Port = port;
                         client.Timeout = 50000;
                         client.EnableSsl = true;

@@ -528,7 +528,7 @@ namespace BRIREVIA.UI.ControlLibrary
                 centerStringFormat.LineAlignment = StringAlignment.Far;
                 // Moves the origin to the left margin at the plot's vertical centre. Offsetting by
                 // the text height keeps the rotated title inside the control.
-                PointF axisTitleStart = new PointF(graphic.MeasureString(_valueAxisTitle, argumentText).Height, (int)contentRectangle.Top + ((int)contentRectangle.Height / 2));
+                PointF axisTitleStart = new PointF(graphic.MeasureString(_valueAxisTitle, argumentText).Height, contentRectangle.Top + (contentRectangle.Height / 2));
                 graphic.TranslateTransform(axisTitleStart.X, axisTitleStart.Y);
                 // After a −90° rotation, the text runs bottom to top. Far line alignment puts it
                 // on the side of the origin facing the plot.
@@ -540,7 +540,7 @@ namespace BRIREVIA.UI.ControlLibrary
                 centerStringFormat.LineAlignment = StringAlignment.Near;
                 // The argument title is centred horizontally and sits 3 pixels above the bottom
                 // edge, inside the bottom margin.
-                graphic.DrawString(_argumentAxisTitle, argumentText, new SolidBrush(_axisColor), (int)this.Width / 2, this.Height - (int)graphic.MeasureString(_argumentAxisTitle, argumentText).Height - 3, centerStringFormat);
+                graphic.DrawString(_argumentAxisTitle, argumentText, new SolidBrush(_axisColor), this.Width / 2, this.Height - (int)graphic.MeasureString(_argumentAxisTitle, argumentText).Height - 3, centerStringFormat);
             }
             graphic.Save();
             graphic.Dispose();

@@ -34,7 +34,7 @@ namespace BRIREVIA.UI.ControlLibrary.BasicControl
             this.SuspendLayout();
             this.BackColor = Color.White;
             this.Cursor = Cursors.Hand;
-            this.Font = new Font("Tahoma", (float)9);
+            this.Font = new Font("Tahoma", 9F);
             this.ForeColor = System.Drawing.Color.Black;
             this.RightToLeft = RightToLeft.Yes;
             this.Size = new Size(80, 30);
