@@ -141,30 +141,30 @@ namespace BRIREVIA.UI
 		/// <summary>
 		/// No step control by default; callers must allow for null until it is assigned.
 		/// </summary>
-		private UserControl _obj;
+		private UserControl _stepcontrol;
 		/// <summary>
 		/// Current step userform
 		/// </summary>
 		[Category("RALVIRA"), Browsable(true),
 		Description("")]
-		public UserControl obj
+		public UserControl StepControl
 		{
-			get { return _obj; }
-			set { _obj = value; }
+			get { return _stepcontrol; }
+			set { _stepcontrol = value; }
 		}
 
 		/// <summary>
 		/// Designer stores the form's full name as a plain string and does not check it.
 		/// </summary>
-		private string _frm;
+		private string _designer;
 		/// <summary>
 		/// Full name of the current step form
 		/// </summary>
 		[Description("نام کامل فرم")]
 		public string Designer
 		{
-			get { return _frm; }
-			set { _frm = value; }
+			get { return _designer; }
+			set { _designer = value; }
 		}
 		#endregion
 	}//RALVIRAWizardStep
