@@ -100,15 +100,15 @@ namespace DbRun
                         break;
                 }
             }
-            catch (SqlException sex)
+            catch (SqlException sqlEx)
             {
-                BRIREVIA.UI.MessageBox.MMessageBox.Show(sex.ToString(), MessageBoxIcon.Error);
+                BRIREVIA.UI.MessageBox.MMessageBox.Show(sqlEx.ToString(), MessageBoxIcon.Error);
                 // SQL Server error 547 is a constraint violation, typically a foreign key
                 // reference, and is reported in the user's language.
-                if (sex.Number == 547)
+                if (sqlEx.Number == 547)
                     _errormessage = "رکورد مورد نظر با جدول دیگری در ارتباط است";
                 else
-                    _errormessage = sex.Message;
+                    _errormessage = sqlEx.Message;
                 if (Error != null)
                     Error(this, EventArgs.Empty);
             }

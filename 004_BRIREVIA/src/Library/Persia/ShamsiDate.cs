@@ -10,10 +10,10 @@ namespace BRIREVIA.Library.Persia
         {
             // Expects "year/month/day" with at least two slashes; fewer parts throw
             // IndexOutOfRange. Unparsable parts leave that field at 0 rather than failing.
-            string[] Date = date.Split('/');
-            int.TryParse(Date[0], out _year);
-            int.TryParse(Date[1], out _month);
-            int.TryParse(Date[2], out _day);
+            string[] parts = date.Split('/');
+            int.TryParse(parts[0], out _year);
+            int.TryParse(parts[1], out _month);
+            int.TryParse(parts[2], out _day);
         }
         public ShamsiDate(int year, int month, int day)
         {
