@@ -58,14 +58,14 @@ namespace BRIREVIA.UI.ControlLibrary
                         popup.Tree.Nodes.Add(dr[_valuemember].ToString(), dr[_displaymember].ToString());
                     else
                     {
-                        Stack<TreeNode> _stack = new Stack<TreeNode>();
+                        Stack<TreeNode> stack = new Stack<TreeNode>();
                         foreach (TreeNode item in popup.Tree.Nodes)
                         {
-                            _stack.Push(item);
+                            stack.Push(item);
                         }
-                        while (_stack.Count > 0)
+                        while (stack.Count > 0)
                         {
-                            node = _stack.Pop();
+                            node = stack.Pop();
                             if (node.Name == dr[_parentidname].ToString())
                             {
                                 node.Nodes.Add(dr[_valuemember].ToString(), dr[_displaymember].ToString());
@@ -75,7 +75,7 @@ namespace BRIREVIA.UI.ControlLibrary
                             {
                                 foreach (TreeNode item in node.Nodes)
                                 {
-                                    _stack.Push(item);
+                                    stack.Push(item);
                                 }
                             }
                         }

@@ -334,16 +334,16 @@ namespace BRIREVIA.UI.ControlLibrary.BasicControl
         private bool ctrl_down = false;
         private void toolStripMenuItem8_Click(object sender, EventArgs e)
         {
-            frm = new DateBoxHelpUI();
-            frm.Deactivate += new EventHandler(frm_Deactivate);
-            frm.Location = this.PointToScreen(new Point(0, 0));
-            frm.Show();
+            helpForm = new DateBoxHelpUI();
+            helpForm.Deactivate += new EventHandler(helpForm_Deactivate);
+            helpForm.Location = this.PointToScreen(new Point(0, 0));
+            helpForm.Show();
         }   
-        void frm_Deactivate(object sender, EventArgs e)
+        void helpForm_Deactivate(object sender, EventArgs e)
         {
-            frm.Close();
+            helpForm.Close();
         }
-        private DateBoxHelpUI frm;
+        private DateBoxHelpUI helpForm;
 
         private void DateBox_TextChanged(object sender, EventArgs e)
         {

@@ -58,23 +58,23 @@ namespace BRIREVIA.UI.ControlLibrary.BasicControl
         /// </summary>
         private string NumberString(string s)
         {
-            string r = string.Empty;
+            string result = string.Empty;
             foreach (char item in s)
             {
-                if ((item >= '0' && item <= '9') || (item == '.' && !r.Contains(".")))
+                if ((item >= '0' && item <= '9') || (item == '.' && !result.Contains(".")))
                 {
-                    r += item;
+                    result += item;
                 }
             }
-            return r;
+            return result;
         }
 
         /// <summary>
         /// Digits are mapped back before filtering, so pasted text in either digit set is read too.
         /// </summary>
-        private string Persian2English(string pars)
+        private string Persian2English(string text)
         {
-            return NumberString(pars
+            return NumberString(text
                 .Replace("٠", "0")
                 .Replace("١", "1")
                 .Replace("٢", "2")
