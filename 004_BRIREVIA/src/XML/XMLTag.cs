@@ -93,23 +93,23 @@ namespace BRIREVIA.XML
         /// </summary>
         public string ToString(int Level)
         {
-            string StreamOfData = string.Empty;
+            string xml = string.Empty;
             // With no value and no children, the tag is written self-closing, as in <a/>.
             if (string.IsNullOrEmpty(_value) && _tags.Count == 0)
-                StreamOfData = Space(Level * 4) + "<" + _name + _properties.ToString() + "/>" + System.Environment.NewLine;
+                xml = Space(Level * 4) + "<" + _name + _properties.ToString() + "/>" + System.Environment.NewLine;
             else
             {
-                StreamOfData = Space(Level * 4) + "<" + _name + _properties.ToString() + ">";
+                xml = Space(Level * 4) + "<" + _name + _properties.ToString() + ">";
                 // A value takes precedence: when both a value and children exist, the children are
                 // not written.
                 if (!string.IsNullOrEmpty(_value))
-                    StreamOfData += System.Security.SecurityElement.Escape(_value) + "</" + _name + ">" + System.Environment.NewLine;
+                    xml += System.Security.SecurityElement.Escape(_value) + "</" + _name + ">" + System.Environment.NewLine;
                 else
                     if (_tags.Count > 0)
-                        StreamOfData += System.Environment.NewLine + _tags.ToString(Level + 1) + Space(Level * 4) +
+                        xml += System.Environment.NewLine + _tags.ToString(Level + 1) + Space(Level * 4) +
                                             "</" + _name + ">" + System.Environment.NewLine;
             }
-            return StreamOfData;
+            return xml;
         }
         #endregion
     }

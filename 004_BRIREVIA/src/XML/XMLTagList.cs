@@ -23,12 +23,12 @@ namespace BRIREVIA.XML
         /// </summary>
         public string ToString(int Level)
         {
-            string TempData = string.Empty;
+            string xml = string.Empty;
             foreach (XMLTag item in _items)
             {
-                TempData += item.ToString(Level);
+                xml += item.ToString(Level);
             }
-            return TempData;
+            return xml;
         }
         #endregion
         #region Implemented
