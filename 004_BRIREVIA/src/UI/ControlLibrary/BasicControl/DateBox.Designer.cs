@@ -142,7 +142,7 @@ namespace BRIREVIA.UI.ControlLibrary.BasicControl
             this.RightToLeft = System.Windows.Forms.RightToLeft.Yes;
             this.Text = "    /  /";
             this.TextAlign = System.Windows.Forms.HorizontalAlignment.Right;
-            this.KeyDown += new System.Windows.Forms.KeyEventHandler(this.My_KeyDown);
+            this.KeyDown += new System.Windows.Forms.KeyEventHandler(this.DateBox_KeyDown);
             this.KeyUp += new System.Windows.Forms.KeyEventHandler(this.DateBox_KeyUp);
             this.TextChanged += new System.EventHandler(this.DateBox_TextChanged);
             this.contextMenuStrip1.ResumeLayout(false);

@@ -188,7 +188,7 @@ namespace BRIREVIA.UI.ControlLibrary.BasicControl
         }
         #endregion
 
-        private void My_KeyDown(object sender, KeyEventArgs e)
+        private void DateBox_KeyDown(object sender, KeyEventArgs e)
         {
             if(e.Control)ctrl_down = true;
 
