@@ -463,7 +463,7 @@ namespace BRIREVIA.UI.ControlLibrary
                         Point end = new Point((int)graphPointer.X(verticalGuide), (int)graphPointer.Y(ValueAxisMaximum));
                         graphic.DrawLine(new Pen(_guideLinesColor), start, end);
                     }
-                Font argumentText = new Font(this.Font.Name, 8);
+                Font axisTitleFont = new Font(this.Font.Name, 8);
                 // Ticks step by one unit from the first argument, so fractional arguments get
                 // ticks only at whole-unit offsets from the first. A wide range produces one label
                 // per unit. The count runs in double, as a float past 2^24 stays put when 1 is
@@ -528,19 +528,19 @@ namespace BRIREVIA.UI.ControlLibrary
                 centerStringFormat.LineAlignment = StringAlignment.Far;
                 // Moves the origin to the left margin at the plot's vertical centre. Offsetting by
                 // the text height keeps the rotated title inside the control.
-                PointF axisTitleStart = new PointF(graphic.MeasureString(_valueAxisTitle, argumentText).Height, contentRectangle.Top + (contentRectangle.Height / 2));
+                PointF axisTitleStart = new PointF(graphic.MeasureString(_valueAxisTitle, axisTitleFont).Height, contentRectangle.Top + (contentRectangle.Height / 2));
                 graphic.TranslateTransform(axisTitleStart.X, axisTitleStart.Y);
                 // After a −90° rotation, the text runs bottom to top. Far line alignment puts it
                 // on the side of the origin facing the plot.
                 graphic.RotateTransform(-90);
-                graphic.DrawString(_valueAxisTitle, argumentText, new SolidBrush(_axisColor), 0, 0, centerStringFormat);
+                graphic.DrawString(_valueAxisTitle, axisTitleFont, new SolidBrush(_axisColor), 0, 0, centerStringFormat);
                 // Later drawing uses untransformed coordinates, so the rotation must be undone
                 // here.
                 graphic.ResetTransform();
                 centerStringFormat.LineAlignment = StringAlignment.Near;
                 // The argument title is centred horizontally and sits 3 pixels above the bottom
                 // edge, inside the bottom margin.
-                graphic.DrawString(_argumentAxisTitle, argumentText, new SolidBrush(_axisColor), this.Width / 2, this.Height - (int)graphic.MeasureString(_argumentAxisTitle, argumentText).Height - 3, centerStringFormat);
+                graphic.DrawString(_argumentAxisTitle, axisTitleFont, new SolidBrush(_axisColor), this.Width / 2, this.Height - (int)graphic.MeasureString(_argumentAxisTitle, axisTitleFont).Height - 3, centerStringFormat);
             }
             graphic.Save();
             graphic.Dispose();

@@ -42,15 +42,15 @@ namespace BRIREVIA.UI.ControlLibrary
                 // The sweep is the share of the range from Minimum that Value, held inside the
                 // range, has reached.
                 int sweep = (Math.Min(Math.Max(_value, _minimum), _maximum) - _minimum) * 360 / (_maximum - _minimum);
-                Graphics Gr;
+                Graphics graphics;
                 SolidBrush emptyBrush = new SolidBrush(_pieemptycolor);
                 SolidBrush fillBrush = new SolidBrush(_piefillcolor);
                 Pen borderPen = new Pen(_piebordercolor);
 
-                Gr = Graphics.FromImage(bmp);
+                graphics = Graphics.FromImage(bmp);
                 // Clearing with the control's back colour blends the unpainted corners into the
                 // control.
-                Gr.Clear(this.BackColor);
+                graphics.Clear(this.BackColor);
 
 
                 // Five passes shift the pie up one pixel each, from y=9 to y=5, so the stacked
@@ -58,23 +58,23 @@ namespace BRIREVIA.UI.ControlLibrary
                 // but the lower rim.
                 for (int i = 0; i < 5; i++)
                 {
-                    Gr.FillPie(emptyBrush,
+                    graphics.FillPie(emptyBrush,
                     new Rectangle(new Point(5, 9 - i), new Size(bmp.Width - 10, bmp.Height - 20)), 0, 360);
-                    Gr.FillPie(fillBrush,
+                    graphics.FillPie(fillBrush,
                     new Rectangle(new Point(5, 9 - i), new Size(bmp.Width - 10, bmp.Height - 20)), 0, sweep);
                 }
-                Gr.DrawEllipse(borderPen,
+                graphics.DrawEllipse(borderPen,
                 new Rectangle(new Point(5, 9) , new Size(bmp.Width - 10, bmp.Height - 20)));
 
-                Gr.FillPie(emptyBrush,
+                graphics.FillPie(emptyBrush,
                     new Rectangle(new Point(5, 5), new Size(bmp.Width - 10, bmp.Height - 20)), 0, 360);
-                Gr.FillPie(fillBrush,
+                graphics.FillPie(fillBrush,
                     new Rectangle(new Point(5, 5), new Size(bmp.Width - 10, bmp.Height - 20)), 0, sweep);
-                Gr.DrawEllipse(borderPen,
+                graphics.DrawEllipse(borderPen,
                 new Rectangle(new Point(5, 5), new Size(bmp.Width - 10, bmp.Height - 20)));
 
-                Gr.Save();
-                Gr.Dispose();
+                graphics.Save();
+                graphics.Dispose();
                 emptyBrush.Dispose();
                 fillBrush.Dispose();
                 borderPen.Dispose();
