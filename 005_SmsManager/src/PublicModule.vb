@@ -78,23 +78,23 @@ Public Module PublicModule
 
     Friend Function Get_Query_Parameters(ByVal Query As String) As IDictionary(Of String, String)
         Dim result As New Dictionary(Of String, String)
-        Dim ptr_1 As Integer = 0
-        Dim ptr_2 As Integer
+        Dim atIndex As Integer = 0
+        Dim nameEnd As Integer
         Do
-            ptr_1 = Query.IndexOf("@", ptr_1)
-            If ptr_1 = -1 Then Exit Do
-            ptr_2 = ptr_1
+            atIndex = Query.IndexOf("@", atIndex)
+            If atIndex = -1 Then Exit Do
+            nameEnd = atIndex
             ' A digit right after @ means this is not a parameter name.
-            If ptr_1 + 1 < Query.Length AndAlso Not "0123456789".Contains(Query.Substring(ptr_1 + 1, 1)) Then
-                For i As Integer = ptr_1 + 1 To Query.Length - 1
+            If atIndex + 1 < Query.Length AndAlso Not "0123456789".Contains(Query.Substring(atIndex + 1, 1)) Then
+                For i As Integer = atIndex + 1 To Query.Length - 1
                     If "ABCDEFGHIJKLMNOPQRSTUVWXYZ_0123456789".Contains(Query.Substring(i, 1).ToUpper) Then
-                        ptr_2 = i
+                        nameEnd = i
                     Else
                         Exit For
                     End If
                 Next
-                If ptr_2 > ptr_1 Then
-                    Dim param As String = Query.Substring(ptr_1 + 1, ptr_2 - ptr_1)
+                If nameEnd > atIndex Then
+                    Dim param As String = Query.Substring(atIndex + 1, nameEnd - atIndex)
                     ' Names made only of underscores are ignored.
                     If param.Length > 0 AndAlso param.Replace("_", String.Empty) <> String.Empty Then
                         Dim blnFind As Boolean = False
@@ -107,8 +107,8 @@ Public Module PublicModule
                     End If
                 End If
             End If
-            ' If no name followed, ptr_2 still equals ptr_1, so the scan moves on one character.
-            ptr_1 = ptr_2 + 1
+            ' If no name followed, nameEnd still equals atIndex, so the scan moves on one character.
+            atIndex = nameEnd + 1
         Loop
         Return result
     End Function
