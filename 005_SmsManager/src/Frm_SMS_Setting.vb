@@ -92,7 +92,7 @@ Friend Class Frm_SMS_Setting
 
 #End Region
 
-    Private Sub OkCancelButton1_CancelButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
 
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
 
@@ -133,7 +133,7 @@ Friend Class Frm_SMS_Setting
         Return vaild
     End Function
 
-    Private Sub OkCancelButton1_OKButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
         If TestData() Then
 
