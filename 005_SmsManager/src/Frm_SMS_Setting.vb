@@ -47,31 +47,30 @@ Friend Class Frm_SMS_Setting
     Private Sub RunQuery()
         ' Parameters are read from the query text first so the control can supply their values to
         ' the run.
-        Dim Query_Parameters = Get_Query_Parameters(txtQuery.Text)
-        SmS_Query_Parameters1.Parameters = Query_Parameters
+        SmS_Query_Parameters1.Parameters = Get_Query_Parameters(txtQuery.Text)
 
         db.Do(txtQuery.Text, DbRun.RunMode.DataTable, SmS_Query_Parameters1.AsDbRunParameters)
         If db.Successful Then
 
-            Dim Table_Fields As New DataTable
+            Dim Grid_Fields As New DataTable
             ' Separate tables for the grid and the combo box, since sharing one data source would
             ' share its current position, so a click in the grid would change the chosen phone
             ' field.
-            Dim Table_Fields2 As New DataTable
+            Dim Combo_Fields As New DataTable
 
-            Table_Fields.Columns.Add("Field", GetType(String))
-            Table_Fields2.Columns.Add("Field", GetType(String))
+            Grid_Fields.Columns.Add("Field", GetType(String))
+            Combo_Fields.Columns.Add("Field", GetType(String))
 
             For Each Col As DataColumn In db.TableResult.Columns
-                Table_Fields.Rows.Add(Col.ColumnName)
-                Table_Fields2.Rows.Add(Col.ColumnName)
+                Grid_Fields.Rows.Add(Col.ColumnName)
+                Combo_Fields.Rows.Add(Col.ColumnName)
             Next
 
-            DataGridView1.DataSource = Table_Fields
+            DataGridView1.DataSource = Grid_Fields
 
             cmbTelField.DisplayMember = "Field"
             cmbTelField.ValueMember = "Field"
-            cmbTelField.DataSource = Table_Fields2
+            cmbTelField.DataSource = Combo_Fields
 
         Else
             ' Clears both lists so columns from an earlier query can't be picked.
