@@ -45,11 +45,11 @@ Friend Class Frm_SMS_Template_Group
 
     Private Sub grid_ColumnButtonClick(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.ColumnActionEventArgs) Handles grid.ColumnButtonClick
         If e.Column.Key.ToLower = "query" Then
-            Dim spq As IDictionary(Of String, String) = Get_Query_Parameters(grid.GetValue("Query") & "")
+            Dim queryParameters As IDictionary(Of String, String) = Get_Query_Parameters(grid.GetValue("Query") & "")
             Dim frm As New Frm_SMS_Get_Query_Parameter_Value()
-            frm.Parameters = spq
+            frm.Parameters = queryParameters
             ' A query without parameters runs at once, without asking for values.
-            If spq.Count = 0 OrElse frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If queryParameters.Count = 0 OrElse frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 db.DO(grid.GetValue("Query") & "", DbRun.RunMode.Table, frm.SmS_Query_Parameters1.AsDbRunParameters)
                 If db.Successful Then
                     For Each row As DataRow In db.TableResult.Rows
@@ -63,10 +63,10 @@ Friend Class Frm_SMS_Template_Group
                         Next
                         ' A separate DbRun is used so that db.TableResult, which is still
                         ' being looped over, is not replaced.
-                        Dim db0 As New DbRun.DbRun(HospitalConnectionString)
+                        Dim queueDb As New DbRun.DbRun(HospitalConnectionString)
                         ' Tel_Field must name a column of the query result. One message is
                         ' queued per result row.
-                        db0.DO("INSERT INTO [T_SMS_Ready_To_Send] ([Tel], [Message]) VALUES (@Tel, @Message)", DbRun.RunMode.Table, New DbRun.Parameter("Tel", row(grid.GetValue("Tel_Field") & "") & ""), New DbRun.Parameter("Message", msg))
+                        queueDb.DO("INSERT INTO [T_SMS_Ready_To_Send] ([Tel], [Message]) VALUES (@Tel, @Message)", DbRun.RunMode.Table, New DbRun.Parameter("Tel", row(grid.GetValue("Tel_Field") & "") & ""), New DbRun.Parameter("Message", msg))
                     Next
                 End If
             End If
